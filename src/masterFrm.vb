@@ -1,0 +1,122 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Public Class masterFrm
+    Inherits System.Windows.Forms.Form
+
+    'Windows 窗体设计器所必需的
+    Private components As System.ComponentModel.IContainer
+
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents TraPowerOnDimValue As System.Windows.Forms.TrackBar
+    Friend WithEvents Label49 As System.Windows.Forms.Label
+    Friend WithEvents TimTwinkle As System.Windows.Forms.Timer
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents btnAllAddr As System.Windows.Forms.Button
+    Friend WithEvents dgCommand As System.Windows.Forms.DataGridView
+    Friend WithEvents Panel5 As System.Windows.Forms.Panel
+    Friend WithEvents ChkCycle As System.Windows.Forms.CheckBox
+    Friend WithEvents btnRun As System.Windows.Forms.Button
+    Friend WithEvents btnClearCMD As System.Windows.Forms.Button
+    Friend WithEvents btnDelCMD As System.Windows.Forms.Button
+    Friend WithEvents btnEditCMD As System.Windows.Forms.Button
+    Friend WithEvents btnAddCMD As System.Windows.Forms.Button
+    ''' <summary>
+    ''' ShowDialog returns a DialogResult. Only OK means the user chose a file, so read FileName
+    ''' only after checking for OK.
+    ''' </summary>
+    Friend WithEvents sfdDevice As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents ofdDevice As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents id As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn7 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn10 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn9 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn11 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn8 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cmd_index As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents addr_in As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cmd_in As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Panel7 As System.Windows.Forms.Panel
+    Friend WithEvents Panel8 As System.Windows.Forms.Panel
+    Friend WithEvents btnDown As System.Windows.Forms.Button
+    Friend WithEvents btnUp As System.Windows.Forms.Button
+    Friend WithEvents TimerShowMonitor As System.Windows.Forms.Timer
+    Friend WithEvents TimerReadCash As System.Windows.Forms.Timer
+    Friend WithEvents tpMonitor As System.Windows.Forms.TabPage
+    Friend WithEvents dgMonitor As System.Windows.Forms.DataGridView
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents lblCount As System.Windows.Forms.Label
+    Friend WithEvents Label50 As System.Windows.Forms.Label
+    Friend WithEvents btnClipboard As System.Windows.Forms.Button
+    Friend WithEvents btnClear2 As System.Windows.Forms.Button
+    Friend WithEvents btnBegin As System.Windows.Forms.Button
+    Friend WithEvents lblRepeatCount As System.Windows.Forms.Label
+    Friend WithEvents Label51 As System.Windows.Forms.Label
+    Friend WithEvents index_ As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn4 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn3 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Addr As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents btnTest As System.Windows.Forms.Button
+    Friend WithEvents btnGetCount As System.Windows.Forms.Button
+    Friend WithEvents lblBufCount As System.Windows.Forms.Label
+    Friend WithEvents Label53 As System.Windows.Forms.Label
+
+    ''' <summary>
+    ''' Dim at class level declares Private fields. Each lives as long as this form instance and
+    ''' starts at 0, False or Nothing until it is set.
+    ''' </summary>
+    Dim pMS As Integer
+
+    Dim CurStu As myStatus
+    ''' <summary>
+    ''' Declared with no bounds, so this array is Nothing until a ReDim or an assignment gives it
+    ''' storage. Check for Nothing before reading Length or any element.
+    ''' </summary>
+    Dim pStrByte() As String
+
+    ''' <summary>
+    ''' Like pStrByte, this array has no storage until it is ReDimmed or assigned.
+    ''' </summary>
+    Dim pStrDaLiByte() As String
+    ''' <summary>
+    ''' A Byte holds only 0 to 255. With integer overflow checks on, which is the VB default, going
+    ''' past 255 raises OverflowException instead of wrapping to 0. The same limit applies to
+    ''' pCurFindIndex and pCurRowIndex.
+    ''' </summary>
+    Dim pCurAddrIndex As Byte
+    Dim pCurFindIndex As Byte
+    Dim pCurRowIndex As Byte
+    '有控制按钮要发送数据的总数
+    Dim pSendCount As Integer   '发送总数
+    '接收数据总数
+    Dim pReceiveCountAA As Integer '只发送0，返回AA总数
+    Dim pReceiveCountBB As Integer 'BB总数
+    Dim pCurSearchAddr1 As Integer
+    Dim pCurSearchAddr2 As Integer
+    Dim pCurSearchAddr3 As Integer
+    Dim pProgramAddr As Integer
+    ''' <summary>
+    ''' Being a Byte, this count cannot go above 255. Adding one more at 255 throws
+    ''' OverflowException instead of wrapping.
+    ''' </summary>
+    Dim pAssignCount As Byte
+    ''' <summary>
+    ''' A VB Collection, indexed from 1 rather than 0. It is declared without New, so it stays
+    ''' Nothing until a new Collection is assigned, and calling Add, Count or Item on it before then
+    ''' throws NullReferenceException.
+    ''' </summary>
+    Dim pRecCllt As Collection  '接受到的数据集合
+    Dim pStrTime As String '字符串所代表的时间长度，
+    ''' <summary>
+    ''' Long is 64-bit, so this count is not capped at the Int32 limit that applies to pSendCount
+    ''' and pSendRepeatTotl.
+    ''' </summary>
+    Dim pCountPacket As Long '要发送的命令的个数
+
+    ''' <summary>
+    ''' A Const inside a class with no access modifier is Private, so these values are visible only
+    ''' inside masterFrm.
+    ''' </summary>
+    Const cst_SendSize = 50
+    Const cst_CmdRepeatCount = 2    '重复命令的次数
+End Class
