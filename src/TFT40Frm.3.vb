@@ -489,7 +489,7 @@ err_handle:
             .addBits(eCmdPstType.pType, {CByte(&HCC), CByte(&H77)})
             .addBits(eCmdPstType.pLen, {CByte(0), CByte(0)})
             .addBits(eCmdPstType.pCMMD, {CByte(&HF9), CByte(&HD9)})
-            .addBits(eCmdPstType.pData, {CByte(0), CByte(0)})
+            .addBits(eCmdPstType.Check_CmdPstType, {CByte(0), CByte(0)})
             ' Keep the length step before the checksum step, because the checksum verified in
             ' isCommandCheckOut spans the length bytes.
             .LenCacl_IpsConfig()

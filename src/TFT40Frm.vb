@@ -72,6 +72,10 @@ Partial Public Class TFT40Frm
     Private pDownAll As Boolean
     Private pPicStr() As String
 
+    ''' <summary>
+    ''' The page number now on screen, 0 until one is shown.
+    ''' </summary>
+    Private l As Integer
     Private pChanged As Boolean
     Private pCancel As Boolean
 

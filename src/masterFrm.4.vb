@@ -354,7 +354,7 @@ L0:
         pReceiveCountAA = 0
         pReceiveCountBB = 0
     End Sub
-    Private Sub btnClear2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnClear2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClear2.Click
         clearPro()
     End Sub
     Private Sub clearPro()

@@ -35,7 +35,7 @@ Partial Public Class masterFrm
     Private Sub traFadeTime_Scroll(sender As Object, e As System.EventArgs) Handles traFadeTime.Scroll
         txtFadeTime.Text = CInt(traFadeTime.Value / 15 * 100)
     End Sub
-    Private Sub TraPowerOnDimValue_Scroll(sender As Object, e As System.EventArgs)
+    Private Sub TraPowerOnDimValue_Scroll(sender As Object, e As System.EventArgs) Handles TraPowerOnDimValue.Scroll
         txtPowerOnDimValue.Text = CInt(TraPowerOnDimValue.Value / 30 * 100)
     End Sub
 
@@ -180,7 +180,7 @@ Partial Public Class masterFrm
         CurStu.DTR_ = pValue : DaLiCommandSpecialExe(masterFrm.eDaLiSpecialCmdAddr.SaveToDTR_Addr, pValue, eDaLiCmdType.Brightness_value, False, False)
     End Sub
 
-    Private Sub TimTwinkle_Tick(sender As Object, e As System.EventArgs)
+    Private Sub TimTwinkle_Tick(sender As Object, e As System.EventArgs) Handles TimTwinkle.Tick
         Static _Index As Byte = 0
         ' The value alternates between 254 and 0 on each tick, so the device flashes. The first
         ' tick sends 254.
@@ -188,7 +188,7 @@ Partial Public Class masterFrm
         DaLiCommandExe(CurStu.addr_, _Index, eDaLiCmdType.Brightness_value, False, False, 0)
     End Sub
 
-    Private Sub btnBegin_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnBegin_Click(sender As System.Object, e As System.EventArgs) Handles btnBegin.Click
         If pStart = False Then : btnBegin.Text = "Stop" : pStart = True : Else : btnBegin.Text = "Start" : pStart = False : End If
     End Sub
 
@@ -276,7 +276,7 @@ Partial Public Class masterFrm
         End If
     End Sub
 
-    Private Sub Timer1_Tick(sender As System.Object, e As System.EventArgs)
+    Private Sub Timer1_Tick(sender As System.Object, e As System.EventArgs) Handles Timer1.Tick
         AutoControlPro()
     End Sub
 
@@ -426,7 +426,7 @@ Partial Public Class masterFrm
     End Sub
 
     'delete all address
-    Private Sub btnAllAddr_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnAllAddr_Click(sender As System.Object, e As System.EventArgs) Handles btnAllAddr.Click
         If (CurStu.DevStatus = eDevStatus.disConnected) Then : gMsgErr("Connection disconnected", "Message") : Exit Sub : End If
         If MsgBox("Delete all address ", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Confirm") = MsgBoxResult.No Then : Exit Sub : End If
         ' cmdFinal 128 is &H80, which ReturnControlData lists as DTR as short address. &HFF goes
@@ -436,7 +436,7 @@ Partial Public Class masterFrm
     End Sub
 
     'add command 
-    Private Sub btnAddCMD_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnAddCMD_Click(sender As System.Object, e As System.EventArgs) Handles btnAddCMD.Click
         AddCommandFrm.Init_()
         AddCommandFrm.ShowDialog()
     End Sub
@@ -462,7 +462,7 @@ Partial Public Class masterFrm
         dgCommand.Rows(_Index).Cells(8).Value = mCmd_in
     End Sub
     'edit command
-    Private Sub btnEditCMD_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnEditCMD_Click(sender As System.Object, e As System.EventArgs) Handles btnEditCMD.Click
         editCommand()
     End Sub
     Private Sub editCommand()
@@ -476,17 +476,17 @@ Partial Public Class masterFrm
         AddCommandFrm.ShowDialog()
     End Sub
 
-    Private Sub dgCommand_DoubleClick(sender As System.Object, e As System.EventArgs)
+    Private Sub dgCommand_DoubleClick(sender As System.Object, e As System.EventArgs) Handles dgCommand.DoubleClick
         editCommand()
     End Sub
 
     'clear all the data of the command gridview
-    Private Sub btnClearCMD_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnClearCMD_Click(sender As System.Object, e As System.EventArgs) Handles btnClearCMD.Click
         If MsgBox("Clear all command records", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Confirm") = MsgBoxResult.Yes Then : Me.dgCommand.Rows.Clear() : End If
     End Sub
 
     'delete current data of the command gridview
-    Private Sub btnDelCMD_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnDelCMD_Click(sender As System.Object, e As System.EventArgs) Handles btnDelCMD.Click
         If dgCommand.CurrentRow Is Nothing Then : gMsgErr("Please select the record first", "Message") : Exit Sub : End If
         If MsgBox("Delete current command records", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Confirm") = MsgBoxResult.Yes Then
             ' Renumbering after a removal keeps column 0 running 1..n. Clearing needs no
@@ -501,7 +501,7 @@ Partial Public Class masterFrm
         Next
     End Sub
 
-    Private Sub btnRun_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnRun_Click(sender As System.Object, e As System.EventArgs) Handles btnRun.Click
         If Me.dgCommand.Rows.Count = 0 Then : gMsgErr("Please add at least one record!", "Message") : Exit Sub : End If
         ' Tag "1" means running, so passing it toggles: a running sequence stops and anything else
         ' starts.

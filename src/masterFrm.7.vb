@@ -68,6 +68,78 @@ Partial Public Class masterFrm
         SearchAddrM = &HB3
         SearchAddrL = &HB5
         ProgramAddr_ = &HB7
+        ' The names the bus monitor uses for the same commands.
+        InitialValueControl_Addr = Initialise_
+        Randomize_Addr = Randomise_
+        Compare_Addr = Compare_
+        Withdraw_Addr = WithDraw_
+        SearchHigh_Addr = SearchAddrH
+        SearchMiddle_Addr = SearchAddrM
+        SearchLow_Addr = SearchAddrL
+        Programshort_Addr = ProgramAddr_
+        ' Deleting all addresses sends DTR 255 and then "store DTR as short address" to broadcast.
+        DeleteAllAddr = &HFF
+    End Enum
+
+    ''' <summary>
+    ''' The top three bits of a DALI address byte (mAddr And &amp;HE0).
+    ''' </summary>
+    Private Enum eAddrType As Integer
+        GroupCmd = &H80
+        SpecialCmd = &HA0
+        BroadcastCmd = &HE0
+    End Enum
+
+    Private Enum eCommdCycleType As Integer
+        ThePowerDown_Cmd = &H2
+        AddScene_Cmd = &H40
+        DeleteScene_Cmd = &H50
+        AddGroup_Cmd = &H60
+        DeleteGroup_Cmd = &H70
+    End Enum
+
+    Private Enum eCommdSaveEventType As Integer
+        DtrSaveMaxLevel_Cmd = &H2A
+        DtrSaveMinLevel_Cmd = &H2B
+        DtrSaveFailureLevel_Cmd = &H2C
+        DtrSavePowerOnLevel_Cmd = &H2D
+        DtrSaveFadetime_Cmd = &H2E
+        DtrSaveFaderate_Cmd = &H2F
+    End Enum
+
+    Private Enum eCommdQueryType As Integer
+        GetStatus = &H90
+        GetVersionNumber = &H97
+        GetDTR_ = &H98
+        GetDevType = &H99
+        GetFadeTime_Rate = &HA5
+        GetScene = &HB0
+        GetGroup0_7 = &HC0
+        GetGroup8_15 = &HC1
+    End Enum
+
+    Private Enum eCommdSetControlPower As Integer
+        SetOff_Cmd = &H0
+        ThePowerUp_Cmd = &H1
+        StepUP_Cmd = &H3
+        StepDown_Cmd = &H4
+        SetMax_Cmd = &H5
+        SetMin_Cmd = &H6
+        SetReset_Cmd = &H20
+    End Enum
+
+    Private Enum eCommdSpecialDefineType As Integer
+        UseScene_Cmd = &H10
+        DTR_AsShortAddr_Cmd = &H80
+    End Enum
+
+    Private Enum eCommdReturnType As Integer
+        GetPhysicalMinLevelReturn = &H9A
+        GetCurLevelReturn = &HA0
+        GetMaxLevelReturn = &HA1
+        GetMinLevelReturn = &HA2
+        GetPowerOnLevelReturn = &HA3
+        GetFailureLevelReturn = &HA4
     End Enum
 
     Private Enum eDaLiCmdType
@@ -194,7 +266,7 @@ Partial Public Class masterFrm
 
     End Sub
 
-    Private Sub tbOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbOpen.Click
+    Private Sub tbOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbOpen.Click, OpenToolStripMenuItem.Click
         openFileDevice()
     End Sub
 
@@ -282,7 +354,7 @@ ErrHand:
 
     End Sub
 
-    Private Sub btnClipboard_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnClipboard_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClipboard.Click
 
         Dim mstr_ As String = ""
 
@@ -306,7 +378,7 @@ ErrHand:
 
     End Sub
 
-    Private Sub btnDown_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnDown_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDown.Click
         Dim i_ As Integer
         Dim NextIndex_ As Integer
 
@@ -364,7 +436,7 @@ ErrHand:
 
     End Function
 
-    Private Sub btnUp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnUp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUp.Click
         Dim i_ As Integer
         Dim NextIndex_ As Integer
 
@@ -399,7 +471,8 @@ ErrHand:
 
     End Sub
 
-    Private Sub TimerShowMonitor_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TimerShowMonitor_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerShowMonitor.Tick
+        tickMS()
         ShowMonitorUsbDataRec()
         ' The display pass runs first because removal only drops records that are both handled and
         ' shown.
@@ -432,7 +505,7 @@ ErrHand:
 
     End Sub
 
-    Private Sub TimerReadCash_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TimerReadCash_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerReadCash.Tick
         readUsbDataPro()
 
     End Sub
@@ -495,11 +568,11 @@ ErrHand:
         changeShortAddr()
     End Sub
 
-    Private Sub btnTest_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnTest_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTest.Click
         TestShowData()
     End Sub
 
-    Private Sub btnGetCount_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnGetCount_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGetCount.Click
         OtherCommandExe(225)
     End Sub
 End Class

@@ -119,4 +119,88 @@ Partial Public Class masterFrm
     ''' </summary>
     Const cst_SendSize = 50
     Const cst_CmdRepeatCount = 2    '重复命令的次数
+
+    Private Sub masterFrm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        ' The CRC tables must exist before TimContent sends the first command.
+        CreateByteAry()
+        For i As Integer = 0 To 63
+            cboUniAddr.Items.Add(i)
+            cboUnicastAddrScene.Items.Add(i)
+            If i < 16 Then
+                cboGrpNo.Items.Add(i)
+                cboGroupScene.Items.Add(i)
+            End If
+        Next
+        refreshStatus(False)
+    End Sub
+
+    Private Sub masterFrm_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        stopTimers()
+    End Sub
+
+    ''' <summary>
+    ''' Stops every timer that polls the gateway or runs a sequence.
+    ''' </summary>
+    Private Sub stopTimers()
+        TimContent.Enabled = False
+        TimerRead.Enabled = False
+        TimerReadCash.Enabled = False
+        TimerShowMonitor.Enabled = False
+        TimerOver.Enabled = False
+        TimOverDaLi.Enabled = False
+        Timer1.Enabled = False
+        TimTwinkle.Enabled = False
+    End Sub
+
+    Private Sub tbSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbSave.Click, SaveToolStripMenuItem.Click
+        sfdDevice.Filter = "XML Files(*.xml)|*.xml"
+        sfdDevice.FilterIndex = 1
+        If pFileDevice = "" Then sfdDevice.InitialDirectory = Application.StartupPath
+        sfdDevice.Title = "Save file"
+        sfdDevice.FileName = pFileDevice
+        If sfdDevice.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            pFileDevice = sfdDevice.FileName
+            saveXmlData_DeviceList(pFileDevice)
+        End If
+    End Sub
+
+    Private Sub tbQuit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbQuit.Click, QuitToolStripMenuItem.Click
+        Me.Close()
+    End Sub
+
+    ''' <summary>
+    ''' The upgrade window reads the same gateway, so this window stops reading while it is open and
+    ''' then looks for the gateway again as at start.
+    ''' </summary>
+    Private Sub UpdateToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UpdateToolStripMenuItem.Click
+        stopTimers()
+        CurStu.readUsbData = False
+        upgradeFrm.ShowDialog()
+        refreshStatus(False)
+        TimerShowMonitor.Enabled = True
+        Timer1.Enabled = True
+        TimContent.Enabled = True
+    End Sub
+
+    ''' <summary>
+    ''' Where an assignment starts: the first short address to program, the assignment type, and the
+    ''' INITIALISE argument (255: devices with no short address; 0: all; address*2+1: that device).
+    ''' </summary>
+    Public Sub SetStartAddr(ByVal mStartAddr As Byte, ByVal mAssignType As eAssignType, ByVal mInitAddr As Byte)
+        pProgramAddr = mStartAddr
+        CurStu.AssignAddressType = mAssignType
+        CurStu.AssignAddr = mInitAddr
+    End Sub
+
+    Private Sub ScanDeviceAddrPro()
+        dgDevice.Rows.Clear()
+        pCurAddrIndex = 0
+        pCurFindIndex = 0
+        TSPB1.Minimum = 0
+        TSPB1.Maximum = cst_ScanMax
+        TSPB1.Value = 0
+        TSPB1.Visible = True
+        Cursor = Cursors.WaitCursor
+        scanDeviceAddr()
+    End Sub
 End Class

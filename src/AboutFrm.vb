@@ -1,0 +1,31 @@
+''' <summary>
+''' Help > About: the program's title and version from My.Application.Info.
+''' </summary>
+Public Class AboutFrm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lblTitle As New Label
+    Friend WithEvents lblVersion As New Label
+    Friend WithEvents btnOK As New Button
+
+    Public Sub New()
+        Me.Text = "About " & My.Application.Info.Title
+        Me.FormBorderStyle = FormBorderStyle.FixedDialog
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.StartPosition = FormStartPosition.CenterParent
+        Me.ClientSize = New Size(300, 120)
+        lblTitle.SetBounds(12, 12, 276, 20)
+        lblTitle.Text = My.Application.Info.Title
+        lblVersion.SetBounds(12, 40, 276, 20)
+        lblVersion.Text = "Version " & My.Application.Info.Version.ToString
+        btnOK.SetBounds(213, 85, 75, 23)
+        btnOK.Text = "OK"
+        Me.AcceptButton = btnOK
+        Me.Controls.AddRange(New Control() {lblTitle, lblVersion, btnOK})
+    End Sub
+
+    Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
+        Me.Close()
+    End Sub
+End Class
