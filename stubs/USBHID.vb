@@ -29,7 +29,8 @@ Public Module USBHID
         End Sub
     End Class
 
-    Private ReadOnly pGear() As DaliGear = {New DaliGear(0, 6), New DaliGear(1, 0), New DaliGear(255, 6)}
+    ' Short address 0 (LED), short address 1 (fluorescent) and one with no short address (LED).
+    Private pGear() As DaliGear = NewBus()
     Private ReadOnly pReports As New Queue(Of Byte())
     Private ReadOnly pRandom As New Random()
     Private pSearchAddr As Integer
@@ -38,6 +39,10 @@ Public Module USBHID
     Private pLoadSize, pLoadBytes, pLoadBlocks As Integer
     ' The panel's stored download index: random id and flow index.
     Private pPanelId, pPanelFlow As Integer
+
+    Private Function NewBus() As DaliGear()
+        Return {New DaliGear(0, 6), New DaliGear(1, 0), New DaliGear(255, 6)}
+    End Function
 
     Public Function FindTheHid() As Boolean
         Return True
