@@ -53,7 +53,8 @@ Public MustInherit Class UiTest
             If Answers.Count > 0 Then
                 Answers.Dequeue()(f)
             Else
-                Click(f, "OK")
+                Dim vButtons As List(Of String) = AllControls(f).OfType(Of Button)().Select(Function(b) b.Text.Replace("&", "")).ToList()
+                Click(f, {"OK", "No", "Cancel"}.Concat(vButtons).First(Function(b) vButtons.Contains(b)))
             End If
             Exit For
         Next
@@ -90,7 +91,9 @@ Public MustInherit Class UiTest
 
     Public Sub Dispose() Implements IDisposable.Dispose
         pTimer.Stop()
-        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+        ' Closing lets each window stop its timers; a box that asks on closing gets "No".
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().Reverse().ToList()
+            f.Close()
             f.Dispose()
         Next
     End Sub
