@@ -120,9 +120,9 @@ Public Module USBHID
                 Case &HAB ' withdraw
                     If g.Initialised And g.RandomAddr = pSearchAddr Then g.Withdrawn = True
                 Case &HB1
-                    pSearchAddr = (pSearchAddr And &HFFFF) Or (mData << 16)
+                    pSearchAddr = (pSearchAddr And &HFFFF) Or (CInt(mData) << 16)
                 Case &HB3
-                    pSearchAddr = (pSearchAddr And &HFF00FF) Or (mData << 8)
+                    pSearchAddr = (pSearchAddr And &HFF00FF) Or (CInt(mData) << 8)
                 Case &HB5
                     pSearchAddr = (pSearchAddr And &HFFFF00) Or mData
                 Case &HB7 ' program short address

@@ -34,14 +34,19 @@ Public MustInherit Class DaliTest
 
     ''' <summary>Scans the bus and waits until every listed device has its type.</summary>
     Protected Sub Scan()
+        Frm.btnClear.PerformClick()
         Frm.btnSrc.PerformClick()
         Assert.True(WaitFor(Function() Frm.dgDevice.Rows.Count > 0 AndAlso Frm.Cursor = Cursors.Default AndAlso Cell(Frm.dgDevice, Frm.dgDevice.Rows.Count - 1, 3) <> ""), "scan did not end: " & Listed() & " " & Frm.Cursor.ToString & " " & Frm.TSPB1.Value & " " & String.Join(";", Messages))
     End Sub
 
     ''' <summary>Waits until the window's sequence ends with its cursor back to default.</summary>
     Protected Function Idle(Optional ByVal mSeconds As Double = 30) As Boolean
-        Pump(0.3)
-        Return WaitFor(Function() Frm.Cursor = Cursors.Default And Answers.Count = 0, mSeconds)
+        Dim vIdle As Func(Of Boolean) = Function() Frm.Cursor Is Cursors.Default And Answers.Count = 0 And Not Application.OpenForms.Cast(Of Form)().Any(Function(f) f.Modal)
+        Do
+            If Not WaitFor(vIdle, mSeconds) Then Return False
+            Pump(0.5)
+        Loop Until vIdle()
+        Return True
     End Function
 
     Protected Sub SelectRow(ByVal mAddr As Integer)

@@ -69,8 +69,15 @@ Public MustInherit Class UiTest
         Return vList
     End Function
 
+    ''' <summary>Clicks the button once the answerer has returned, so that a box it opens is answered too.</summary>
     Protected Shared Sub Click(ByVal mForm As Form, ByVal mButton As String)
-        AllControls(mForm).OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = mButton).PerformClick()
+        Dim vButton As Button = AllControls(mForm).OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = mButton)
+        mForm.BeginInvoke(New MethodInvoker(AddressOf vButton.PerformClick))
+    End Sub
+
+    ''' <summary>Handles the next dialog of type T with mAct.</summary>
+    Protected Sub OnDialog(Of T As Form)(ByVal mAct As Action(Of T))
+        Answers.Enqueue(Sub(f) mAct(CType(f, T)))
     End Sub
 
     ''' <summary>Answers a message box with the button of that text.</summary>
