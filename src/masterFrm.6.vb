@@ -219,7 +219,7 @@ Partial Public Class masterFrm
 
     ''' <summary>
     ''' Called once per Timer1 tick. Position and countdown are Static, so they keep their values
-    ''' between calls and across stop and start. Only the cycle branch puts _Index back to -1. While
+    ''' between calls and across stop and start. After the last row _Index goes back to -1. While
     ''' the device is disconnected the sequence pauses and neither value changes.
     ''' </summary>
     Private Sub AutoControlPro()
@@ -243,8 +243,9 @@ Partial Public Class masterFrm
                 _Index += 1
                 If _Index >= dgCommand.Rows.Count Then
                     ' With Cycle checked, the next tick reloads row 0 and starts over. Otherwise
-                    ' the run stops through AutoRunPro, which sets Tag back to "0".
-                    If ChkCycle.Checked Then : _Index = -1 : Else : AutoRunPro("1") : End If
+                    ' the run stops through AutoRunPro, which sets Tag back to "0", and the next
+                    ' run starts at row 0 too.
+                    _Index = -1 : If Not ChkCycle.Checked Then AutoRunPro("1")
                 Else
                     _Time = CLng(dgCommand.Rows(_Index).Cells(5).Value)
                 End If

@@ -45,13 +45,17 @@ Public MustInherit Class UiTest
     End Sub
 
     Private Sub pTimer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles pTimer.Tick
+        ' A file dialog keeps its form from one showing to the next.
+        pHandled.RemoveWhere(Function(f) Not f.Visible)
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
             If Not f.Modal Or pHandled.Contains(f) Then Continue For
             pHandled.Add(f)
             Dim vText As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
             If vText IsNot Nothing Then Messages.Add(CStr(vText.GetValue(f)))
             If Answers.Count > 0 Then
-                Answers.Dequeue()(f)
+                ' Run outside this tick, so that a box the handler opens is answered too.
+                Dim vAct As Action(Of Form) = Answers.Dequeue()
+                f.BeginInvoke(New MethodInvoker(Sub() vAct(f)))
             Else
                 Dim vButtons As List(Of String) = AllControls(f).OfType(Of Button)().Select(Function(b) b.Text.Replace("&", "")).ToList()
                 Click(f, {"OK", "No", "Cancel"}.Concat(vButtons).First(Function(b) vButtons.Contains(b)))
