@@ -641,6 +641,50 @@ mPicture_Error:
 
         End Property
 
+        ''' <summary>
+        ''' libgdiplus locks no 16-bit format, so the 16-bit methods lock 32-bit ARGB and pack the
+        ''' first mCount bytes here as GDI+ would: two bytes a pixel, low byte first, each row
+        ''' padded to four bytes; 555 keeps the alpha bit (1555), 565 has six bits of green.
+        ''' </summary>
+        Private Shared Sub Pack16(ByVal mLock As System.Drawing.Imaging.BitmapData, ByVal mData() As Byte, ByVal mCount As Integer, ByVal m565 As Boolean)
+            Dim vStride As Integer = ((mLock.Width * 2 + 3) \ 4) * 4
+            For i As Integer = 0 To mCount - 1 Step 2
+                If (i Mod vStride) \ 2 >= mLock.Width Then Continue For
+                Dim c As Integer = System.Runtime.InteropServices.Marshal.ReadInt32(mLock.Scan0, (i \ vStride) * mLock.Stride + (i Mod vStride) * 2)
+                Dim v As Integer = (c And &HFF) >> 3
+                If m565 Then
+                    v = v Or (((c >> 10) And &H3F) << 5) Or (((c >> 19) And &H1F) << 11)
+                Else
+                    v = v Or (((c >> 11) And &H1F) << 5) Or (((c >> 19) And &H1F) << 10) Or If(((c >> 24) And &HFF) >= 128, &H8000, 0)
+                End If
+                mData(i) = v And &HFF
+                If i + 1 < mCount Then mData(i + 1) = v >> 8
+            Next
+        End Sub
+
+        ''' <summary>
+        ''' The reverse of Pack16: writes the first mCount bytes of 16-bit pixels into a 32-bit ARGB
+        ''' lock, opaque.
+        ''' </summary>
+        Private Shared Sub Unpack16(ByVal mData() As Byte, ByVal mLock As System.Drawing.Imaging.BitmapData, ByVal mCount As Integer, ByVal m565 As Boolean)
+            Dim vStride As Integer = ((mLock.Width * 2 + 3) \ 4) * 4
+            For i As Integer = 0 To mCount - 1 Step 2
+                If (i Mod vStride) \ 2 >= mLock.Width Then Continue For
+                Dim v As Integer = mData(i) Or If(i + 1 < mCount, CInt(mData(i + 1)) << 8, 0)
+                Dim r, g, b As Integer
+                b = (v And &H1F) << 3
+                If m565 Then
+                    g = ((v >> 5) And &H3F) << 2 : g = g Or (g >> 6)
+                    r = ((v >> 11) And &H1F) << 3
+                Else
+                    g = ((v >> 5) And &H1F) << 3 : g = g Or (g >> 5)
+                    r = ((v >> 10) And &H1F) << 3
+                End If
+                r = r Or (r >> 5) : b = b Or (b >> 5)
+                System.Runtime.InteropServices.Marshal.WriteInt32(mLock.Scan0, (i \ vStride) * mLock.Stride + (i Mod vStride) * 2, &HFF000000 Or (r << 16) Or (g << 8) Or b)
+            Next
+        End Sub
+
         Public Sub ReadBitmapData_16Bit555(ByRef mPic As PictureBox, ByRef bmpData() As Byte)
             Dim mBitMap As System.Drawing.Bitmap
             Dim bm As System.Drawing.Imaging.BitmapData
@@ -655,15 +699,15 @@ mPicture_Error:
                 ' The lock rectangle takes its width from the picture box but its height from the
                 ' image, so the image must be at least as wide as the control. Locking as 16-bit
                 ' converts every pixel to two bytes, whatever the image's own format.
-                bm = .LockBits(New Rectangle(0, 0, mPic.Width, .Height), System.Drawing.Imaging.ImageLockMode.ReadOnly, System.Drawing.Imaging.PixelFormat.Format16bppArgb1555)
-                ancho = bm.Stride
+                bm = .LockBits(New Rectangle(0, 0, mPic.Width, .Height), System.Drawing.Imaging.ImageLockMode.ReadOnly, System.Drawing.Imaging.PixelFormat.Format32bppArgb)
+                ancho = ((mPic.Width * 2 + 3) \ 4) * 4
                 ptr = bm.Scan0
                 ' Stride is the row length in bytes, rounded up to a multiple of four. For
                 ' example, 100 by 50 pixels gives a stride of 200, so MaxLargo is 9999 and the
                 ' buffer holds 10000 bytes.
                 MaxLargo = .Height * ancho - 1
                 ReDim bmpData(MaxLargo)
-                System.Runtime.InteropServices.Marshal.Copy(ptr, bmpData, 0, MaxLargo)
+                Pack16(bm, bmpData, MaxLargo, False)
                 .UnlockBits(bm)
             End With
         End Sub
@@ -683,12 +727,12 @@ mPicture_Error:
 
             With mBitMap
 
-                bm = .LockBits(New Rectangle(0, 0, mPic.Width, .Height), System.Drawing.Imaging.ImageLockMode.ReadOnly, System.Drawing.Imaging.PixelFormat.Format16bppRgb565)
-                ancho = bm.Stride
+                bm = .LockBits(New Rectangle(0, 0, mPic.Width, .Height), System.Drawing.Imaging.ImageLockMode.ReadOnly, System.Drawing.Imaging.PixelFormat.Format32bppArgb)
+                ancho = ((mPic.Width * 2 + 3) \ 4) * 4
                 ptr = bm.Scan0
                 MaxLargo = .Height * ancho - 1
                 ReDim bmpData(MaxLargo)
-                System.Runtime.InteropServices.Marshal.Copy(ptr, bmpData, 0, MaxLargo)
+                Pack16(bm, bmpData, MaxLargo, True)
                 .UnlockBits(bm)
             End With
         End Sub
@@ -704,13 +748,13 @@ mPicture_Error:
             Srcimg = New System.Drawing.Bitmap(mPic.Image)
 
             With Srcimg
-                bm = .LockBits(New Rectangle(0, 0, mPic.Width, .Height), System.Drawing.Imaging.ImageLockMode.WriteOnly, System.Drawing.Imaging.PixelFormat.Format16bppRgb565)
-                ancho = bm.Stride
+                bm = .LockBits(New Rectangle(0, 0, mPic.Width, .Height), System.Drawing.Imaging.ImageLockMode.WriteOnly, System.Drawing.Imaging.PixelFormat.Format32bppArgb)
+                ancho = ((mPic.Width * 2 + 3) \ 4) * 4
                 ptr = bm.Scan0
                 MaxLargo = .Height * ancho - 1
                 ' BmpData must use the same stride and height as this lock. A buffer from the
                 ' matching Read routine on a picture of the same size meets this.
-                System.Runtime.InteropServices.Marshal.Copy(BmpData, 0, ptr, MaxLargo)
+                Unpack16(BmpData, bm, MaxLargo, True)
                 .UnlockBits(bm)
                 ' The shown image is replaced by a new bitmap, so the Graphics made in the
                 ' Picturebox setter still points at the old image. Assign Picturebox again before
@@ -733,11 +777,11 @@ mPicture_Error:
 
             With Srcimg
 
-                bm = .LockBits(New Rectangle(0, 0, mPic.Width, .Height), System.Drawing.Imaging.ImageLockMode.WriteOnly, System.Drawing.Imaging.PixelFormat.Format16bppRgb555)
-                ancho = bm.Stride
+                bm = .LockBits(New Rectangle(0, 0, mPic.Width, .Height), System.Drawing.Imaging.ImageLockMode.WriteOnly, System.Drawing.Imaging.PixelFormat.Format32bppArgb)
+                ancho = ((mPic.Width * 2 + 3) \ 4) * 4
                 ptr = bm.Scan0
                 MaxLargo = .Height * ancho - 1
-                System.Runtime.InteropServices.Marshal.Copy(BmpData, 0, ptr, MaxLargo)
+                Unpack16(BmpData, bm, MaxLargo, False)
                 .UnlockBits(bm)
 
                 mPic.Image = System.Drawing.Bitmap.FromHbitmap(Srcimg.GetHbitmap())

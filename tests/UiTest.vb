@@ -45,11 +45,11 @@ Public MustInherit Class UiTest
     End Sub
 
     Private Sub pTimer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles pTimer.Tick
-        ' A file dialog keeps its form from one showing to the next.
-        pHandled.RemoveWhere(Function(f) Not f.Visible)
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
             If Not f.Modal Or pHandled.Contains(f) Then Continue For
             pHandled.Add(f)
+            ' A file dialog keeps its form from one showing to the next.
+            AddHandler f.VisibleChanged, Sub() If Not f.Visible Then pHandled.Remove(f)
             Dim vText As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
             If vText IsNot Nothing Then Messages.Add(CStr(vText.GetValue(f)))
             If Answers.Count > 0 Then
@@ -101,11 +101,12 @@ Public MustInherit Class UiTest
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        pTimer.Stop()
         ' Closing lets each window stop its timers; a box that asks on closing gets "No".
+        Answers.Clear()
         For Each f As Form In Application.OpenForms.Cast(Of Form)().Reverse().ToList()
             f.Close()
             f.Dispose()
         Next
+        pTimer.Stop()
     End Sub
 End Class
