@@ -154,7 +154,7 @@ Public Class AddCommandFrm
             Exit Sub
         End If
         If Me.txtDelay.Text = "" Then Me.txtDelay.Text = "0"
-        If Not IsNumeric(Me.txtDelay.Text) Then
+        If Not Long.TryParse(Me.txtDelay.Text, 0) OrElse CLng(Me.txtDelay.Text) < 0 Then
             gMsgErr("Invalid 'Delay(ms)'.", "Message")
             Exit Sub
         End If

@@ -8,14 +8,14 @@ Public Class AssignAddressFrm
         Dim mAdd As Integer
 
         If RadAddressless.Checked Then
-            mAdd = CType(cboAddrStart.Text, Integer)
+            If Not Integer.TryParse(cboAddrStart.Text, mAdd) Then mAdd = -1
             If mAdd > 63 Or mAdd < 0 Then
                 gMsgErr("Invalid address!", "Message")
                 cboAddrStart.Focus()
                 Return
             End If
         ElseIf radSpeAddr.Checked Then
-            mAdd = CType(cboSpeAddr.Text, Integer)
+            If Not Integer.TryParse(cboSpeAddr.Text, mAdd) Then mAdd = -1
             If mAdd > 63 Or mAdd < 0 Then
                 gMsgErr("Invalid address!", "Message")
                 cboSpeAddr.Focus()

@@ -3,12 +3,14 @@ Public Class EditLabelFrm
     Dim pLabelPic As PictureBox
     Dim pBackColor As Color
     Dim pFontsize As Byte
+    Dim pLabelText As String
 
     Public Sub Init_(ByRef mPic As PictureBox, ByVal mBackcolor As Color, ByRef fontSize As Byte)
 
         pLabelPic = mPic
         pBackColor = mBackcolor
         pFontsize = fontSize
+        pLabelText = mPic.Tag
 
     End Sub
 
@@ -29,11 +31,14 @@ Public Class EditLabelFrm
         gTmpByte = udFontSize.Value
 
 
+        Me.DialogResult = DialogResult.OK
         Me.Close()
 
     End Sub
 
     Private Sub EditLabelFrm_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        ' Closed without OK: the size preview has redrawn the label, so it goes back to its text and size.
+        If Me.DialogResult <> DialogResult.OK Then Call New picPrintTextCls().Print(pLabelText, pLabelPic, pFontsize, pBackColor, True)
         pLabelPic = Nothing
     End Sub
 

@@ -55,8 +55,9 @@ Partial Public Class TFT40Frm
         Next
         showTFT_Info(1)
         ' Setting Value fires ValueChanged when it differs, which first saves the controls into
-        ' page l. Page 1 is shown above so the controls already hold the new data when that
-        ' happens.
+        ' page l. Page 1 is shown above and l set to it, so the controls already hold page 1's
+        ' new data and go back into page 1 when that happens.
+        l = 1
         txtPageIndex.Value = 1
 
         pFileName = ""
@@ -80,6 +81,8 @@ Partial Public Class TFT40Frm
                         e.Cancel = True
                     Case MsgBoxResult.Yes
                         Call saveFile()
+                        ' A save cancelled in its dialog leaves the changes unsaved and the form open.
+                        e.Cancel = pChanged
                     Case MsgBoxResult.No
                         'do_nothing
                     Case Else   'Do_nothing

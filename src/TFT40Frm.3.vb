@@ -152,6 +152,8 @@ Partial Public Class TFT40Frm
             Select Case tmpVal
                 Case MsgBoxResult.Yes
                     saveFile()
+                    ' A save cancelled in its dialog leaves the changes unsaved, so they stay.
+                    If pChanged Then Exit Sub
                 Case MsgBoxResult.No
 
                 Case MsgBoxResult.Cancel
@@ -290,6 +292,8 @@ Partial Public Class TFT40Frm
             Select Case tmpVal
                 Case MsgBoxResult.Yes
                     saveFile()
+                    ' A save cancelled in its dialog leaves the changes unsaved, so they stay.
+                    If pChanged Then Exit Sub
                 Case MsgBoxResult.No
 
                 Case MsgBoxResult.Cancel
@@ -821,10 +825,11 @@ err_h:
 
         Select Case countBytes
             Case 4
-                ' Big-endian, so {00,00,01,02} gives 258. With 256& the sum is computed as Long,
-                ' and a 4-byte value whose first byte is &H80 or more does not fit the Integer
-                ' result. Any count other than 2 to 4 returns the single byte at startIndex.
-                arrToLng = mArr(startIndex + 0) * 256& * 256& * 256& _
+                ' Big-endian, so {00,00,01,02} gives 258. The first byte is shifted as an Integer,
+                ' so a first byte of &H80 or more gives the negative Integer of those four bytes,
+                ' as FF FF FF FF gives -1. Any count other than 2 to 4 returns the single byte at
+                ' startIndex.
+                arrToLng = (CInt(mArr(startIndex + 0)) << 24) _
                           + mArr(startIndex + 1) * 256& * 256& _
                           + mArr(startIndex + 2) * 256& _
                           + mArr(startIndex + 3)

@@ -108,7 +108,7 @@ Partial Public Class TFT40Frm
         Dim mSecn As clsTFTsection
         For i = 1 To 10
             mPage = pTPCllt.Item(i)
-            For j = 1 To 3
+            For j = 1 To 4
                 mSecn = mPage.pSetnCllt.Item(j)
                 ' 255 is the same value GetClltItemIndex returns when nothing matches. Every index
                 ' is cleared first so removed captions and pictures do not keep old positions.
@@ -125,7 +125,7 @@ Partial Public Class TFT40Frm
         '..........重新入栈索引值。..........
         For i = 1 To 10
             mPage = pTPCllt.Item(i)
-            For j = 1 To 3
+            For j = 1 To 4
                 mSecn = mPage.pSetnCllt.Item(j)
                 If mSecn.pSecMainType > 0 Then
           If mSecn.pSectionAType > 0 Then
@@ -178,7 +178,7 @@ Partial Public Class TFT40Frm
       Dim mSecn As clsTFTsection
       For i = 1 To 10
         mPage = pTPCllt.Item(i)
-        For j = 1 To 3
+        For j = 1 To 4
           mSecn = mPage.pSetnCllt.Item(j)
                 If mSecn.pSecMainType > 0 Then
           If mSecn.pSectionAType > 0 Then
@@ -282,7 +282,7 @@ Partial Public Class TFT40Frm
       '.....再添加新的
       For i = 1 To 10
         mPage = pTPCllt.Item(i)
-        For j = 1 To 3
+        For j = 1 To 4
           mSecn = mPage.pSetnCllt.Item(j)
           If mSecn.pSecMainType > 0 Then
             If mSecn.pSectionAType > 0 Then

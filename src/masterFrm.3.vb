@@ -13,7 +13,7 @@ Partial Public Class masterFrm
         Err.Clear()
         msg_ = ""
         Dim pIdxTmp As Byte = 3
-        If mByte(1) = 221 Then pIdxTmp = 2
+        If UBound(mByte) >= 1 AndAlso mByte(1) = 221 Then pIdxTmp = 2
         ' Frames shorter than three bytes, or failing the integrity check, are only shown as error
         ' data and never dispatched.
         If UBound(mByte) < 2 Then

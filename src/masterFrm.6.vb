@@ -194,7 +194,7 @@ Partial Public Class masterFrm
 
     Public Function GetMiniTime() As String
         Dim H As Integer, M As Integer, S As Integer, MS As Integer
-        Dim Time As Single
+        Dim Time As Long
         Time = timeGetTime()
         MS = Time Mod 1000 : Time = CLng(Time) \ 1000 - _
             Hour(Now) * 3600 - _
@@ -212,8 +212,8 @@ Partial Public Class masterFrm
         ' Keeps the last three digits of timeGetTime's value as a millisecond part. A value under
         ' 100 gives fewer digits, so the result is shorter.
         Time = Microsoft.VisualBasic.Right(Time, 3)
-        ' Local time is moved back 8 hours before the seconds are counted.
-        GetUnixTime_ms = DateDiff("s", "1970-1-1 0:0:0", DateAdd("h", -8, Now)) & Time
+        ' Local time is taken as UTC before the seconds are counted.
+        GetUnixTime_ms = DateDiff("s", "1970-1-1 0:0:0", Now.ToUniversalTime()) & Time
     End Function
 
 
@@ -301,15 +301,15 @@ Partial Public Class masterFrm
         Dim mAddrT As Byte = mAddr And &HE0
         Dim _Type As String = "", _isSpecial As Boolean = False, _Addr As String = ""
         Dim _DescCmd As String = ""
-        ' Bit 7 clear means a short address. The masked value is shown unshifted, so &H0B is
-        ' listed as 10. The mask drops bit 0, which is tested further down.
-        If (mAddr And &H80) = 0 Then : _Type = "Unicast control" : _Addr = (mAddr And &H7E) : _
+        ' Bit 7 clear means a short address, held in bits 1 to 6, so &H0B is listed as 5. Bit 0
+        ' is tested further down.
+        If (mAddr And &H80) = 0 Then : _Type = "Unicast control" : _Addr = (mAddr And &H7E) \ 2 : _
         Else
             ' mAddrT keeps the top three bits, so &HA5 gives &HA0. Only bytes with bit 7 set reach
             ' this Select. A value that matches no case leaves _Type and _Addr empty.
             Select Case mAddrT
                 Case eAddrType.GroupCmd
-                    _Type = "Multcast control " : _Addr = mAddr And &H1E
+                    _Type = "Multcast control " : _Addr = (mAddr And &H1E) \ 2
                 Case eAddrType.BroadcastCmd
                     _Type = "Broadcast control" : _Addr = 254
                 Case eAddrType.SpecialCmd

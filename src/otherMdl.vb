@@ -9,7 +9,7 @@ Public Module otherMdl
 #End Region
 
 #Region " ===================================2st API_TimeGetTime================================="
-    Declare Function timeGetTime Lib "winmm.dll" () As Long
+    Declare Function timeGetTime Lib "winmm.dll" () As UInteger
 #End Region
 
 #Region " ===================================0.DaLi_Cmd================================="
@@ -443,6 +443,7 @@ End Module
             ' mgfxGraphics.
             With Me
                 .mgfxGraphics.Clear(Me.backColor)
+                If Not .mftFont Is Nothing Then .mftFont.Dispose()
                 .mftFont = New System.Drawing.Font(Me.msFontName, Me.msFontSize, .mfntFontStyle, System.Drawing.GraphicsUnit.Pixel)
 
 
@@ -533,6 +534,7 @@ mPrint_Error:
                 ' Sizes outside 6 to 26 pixels fall back to 15.
                 If (fontSize < 6) Or (fontSize > 26) Then fontSize = 15
                 .mgfxGraphics.Clear(mBackColor)
+                If Not .mftFont Is Nothing Then .mftFont.Dispose()
                 .mftFont = New System.Drawing.Font(Me.msFontName,   fontSize, .mfntFontStyle, System.Drawing.GraphicsUnit.Pixel)
                 .mgfxGraphics.DrawString(sText, .mftFont, mColor, .msngCurPosX, .msngCurPosY, System.Drawing.StringFormat.GenericDefault)
 
@@ -577,6 +579,7 @@ mPrint_Error:
                     
                     ' Drawing goes into the image object itself, so the picture box only shows it
                     ' after a Refresh.
+                    If Not .mgfxGraphics Is Nothing Then .mgfxGraphics.Dispose()
                     .mgfxGraphics = System.Drawing.Graphics.FromImage(value.Image)
 
                 End With
@@ -643,11 +646,12 @@ mPicture_Error:
 
         ''' <summary>
         ''' libgdiplus locks no 16-bit format, so the 16-bit methods lock 32-bit ARGB and pack the
-        ''' first mCount bytes here as GDI+ would: two bytes a pixel, low byte first, each row
-        ''' padded to four bytes; 555 keeps the alpha bit (1555), 565 has six bits of green.
+        ''' first mCount bytes here as GDI+ would: two bytes a pixel, low byte first, mCount over the
+        ''' lock's height bytes a row, so columns past the lock's width stay 0; 555 keeps the alpha
+        ''' bit (1555), 565 has six bits of green.
         ''' </summary>
         Private Shared Sub Pack16(ByVal mLock As System.Drawing.Imaging.BitmapData, ByVal mData() As Byte, ByVal mCount As Integer, ByVal m565 As Boolean)
-            Dim vStride As Integer = ((mLock.Width * 2 + 3) \ 4) * 4
+            Dim vStride As Integer = mCount \ mLock.Height
             For i As Integer = 0 To mCount - 1 Step 2
                 If (i Mod vStride) \ 2 >= mLock.Width Then Continue For
                 Dim c As Integer = System.Runtime.InteropServices.Marshal.ReadInt32(mLock.Scan0, (i \ vStride) * mLock.Stride + (i Mod vStride) * 2)
@@ -667,7 +671,7 @@ mPicture_Error:
         ''' lock, opaque.
         ''' </summary>
         Private Shared Sub Unpack16(ByVal mData() As Byte, ByVal mLock As System.Drawing.Imaging.BitmapData, ByVal mCount As Integer, ByVal m565 As Boolean)
-            Dim vStride As Integer = ((mLock.Width * 2 + 3) \ 4) * 4
+            Dim vStride As Integer = mCount \ mLock.Height
             For i As Integer = 0 To mCount - 1 Step 2
                 If (i Mod vStride) \ 2 >= mLock.Width Then Continue For
                 Dim v As Integer = mData(i) Or If(i + 1 < mCount, CInt(mData(i + 1)) << 8, 0)
@@ -696,10 +700,10 @@ mPicture_Error:
 
             With mBitMap
 
-                ' The lock rectangle takes its width from the picture box but its height from the
-                ' image, so the image must be at least as wide as the control. Locking as 16-bit
-                ' converts every pixel to two bytes, whatever the image's own format.
-                bm = .LockBits(New Rectangle(0, 0, mPic.Width, .Height), System.Drawing.Imaging.ImageLockMode.ReadOnly, System.Drawing.Imaging.PixelFormat.Format32bppArgb)
+                ' The data rows take their width from the picture box and their count from the
+                ' image; the lock stops at the image's own width where that is narrower. Every
+                ' pixel becomes two bytes, whatever the image's own format.
+                bm = .LockBits(New Rectangle(0, 0, Math.Min(mPic.Width, .Width), .Height), System.Drawing.Imaging.ImageLockMode.ReadOnly, System.Drawing.Imaging.PixelFormat.Format32bppArgb)
                 ancho = ((mPic.Width * 2 + 3) \ 4) * 4
                 ptr = bm.Scan0
                 ' Stride is the row length in bytes, rounded up to a multiple of four. For
@@ -707,8 +711,9 @@ mPicture_Error:
                 ' buffer holds 10000 bytes.
                 MaxLargo = .Height * ancho - 1
                 ReDim bmpData(MaxLargo)
-                Pack16(bm, bmpData, MaxLargo, False)
+                Pack16(bm, bmpData, MaxLargo + 1, False)
                 .UnlockBits(bm)
+                .Dispose()
             End With
         End Sub
 
@@ -727,13 +732,14 @@ mPicture_Error:
 
             With mBitMap
 
-                bm = .LockBits(New Rectangle(0, 0, mPic.Width, .Height), System.Drawing.Imaging.ImageLockMode.ReadOnly, System.Drawing.Imaging.PixelFormat.Format32bppArgb)
+                bm = .LockBits(New Rectangle(0, 0, Math.Min(mPic.Width, .Width), .Height), System.Drawing.Imaging.ImageLockMode.ReadOnly, System.Drawing.Imaging.PixelFormat.Format32bppArgb)
                 ancho = ((mPic.Width * 2 + 3) \ 4) * 4
                 ptr = bm.Scan0
                 MaxLargo = .Height * ancho - 1
                 ReDim bmpData(MaxLargo)
-                Pack16(bm, bmpData, MaxLargo, True)
+                Pack16(bm, bmpData, MaxLargo + 1, True)
                 .UnlockBits(bm)
+                .Dispose()
             End With
         End Sub
 
@@ -748,18 +754,18 @@ mPicture_Error:
             Srcimg = New System.Drawing.Bitmap(mPic.Image)
 
             With Srcimg
-                bm = .LockBits(New Rectangle(0, 0, mPic.Width, .Height), System.Drawing.Imaging.ImageLockMode.WriteOnly, System.Drawing.Imaging.PixelFormat.Format32bppArgb)
+                bm = .LockBits(New Rectangle(0, 0, Math.Min(mPic.Width, .Width), .Height), System.Drawing.Imaging.ImageLockMode.WriteOnly, System.Drawing.Imaging.PixelFormat.Format32bppArgb)
                 ancho = ((mPic.Width * 2 + 3) \ 4) * 4
                 ptr = bm.Scan0
                 MaxLargo = .Height * ancho - 1
                 ' BmpData must use the same stride and height as this lock. A buffer from the
                 ' matching Read routine on a picture of the same size meets this.
-                Unpack16(BmpData, bm, MaxLargo, True)
+                Unpack16(BmpData, bm, MaxLargo + 1, True)
                 .UnlockBits(bm)
                 ' The shown image is replaced by a new bitmap, so the Graphics made in the
                 ' Picturebox setter still points at the old image. Assign Picturebox again before
                 ' the next Print.
-                mPic.Image = System.Drawing.Bitmap.FromHbitmap(Srcimg.GetHbitmap())
+                mPic.Image = Srcimg
                 mPic.Refresh()
             End With
 
@@ -777,14 +783,14 @@ mPicture_Error:
 
             With Srcimg
 
-                bm = .LockBits(New Rectangle(0, 0, mPic.Width, .Height), System.Drawing.Imaging.ImageLockMode.WriteOnly, System.Drawing.Imaging.PixelFormat.Format32bppArgb)
+                bm = .LockBits(New Rectangle(0, 0, Math.Min(mPic.Width, .Width), .Height), System.Drawing.Imaging.ImageLockMode.WriteOnly, System.Drawing.Imaging.PixelFormat.Format32bppArgb)
                 ancho = ((mPic.Width * 2 + 3) \ 4) * 4
                 ptr = bm.Scan0
                 MaxLargo = .Height * ancho - 1
-                Unpack16(BmpData, bm, MaxLargo, False)
+                Unpack16(BmpData, bm, MaxLargo + 1, False)
                 .UnlockBits(bm)
 
-                mPic.Image = System.Drawing.Bitmap.FromHbitmap(Srcimg.GetHbitmap())
+                mPic.Image = Srcimg
                 mPic.Refresh()
 
             End With

@@ -518,8 +518,9 @@ Label_Exit:
             Dim maxPst As Long, tmpCnt As Long
             maxPst = fenl.Length
             If chkSplit.Checked Then
-                ' In split mode the last byte sent is EndPst - 1 rather than the end of the file.
-                maxPst = EndPst - 1
+                ' In split mode the last byte sent is the one before address EndPst, 1-based
+                ' position EndPst, rather than the end of the file.
+                maxPst = EndPst
             Else
 
             End If
@@ -569,6 +570,7 @@ Label_Exit:
                     .DevStatus = eDevStatus.disConnected
                     .CmdStaus = eCmdStatus.Free
                     SetCtlStu()
+                    tb.Close()
                     Exit Sub
                 End If
 
@@ -578,7 +580,7 @@ Label_Exit:
                 mByte = Nothing
 
                 ' The bar shows the bytes sent before this block; CurPst then moves past it.
-                PB.Value = CurPst - StartPst
+                PB.Value = CurPst - 1 - StartPst
                 CurPst = CurPst + tmpCnt
 
                 SendCount = SendCount + 1
@@ -703,10 +705,12 @@ Label_Error:
                     gMsgErr("Application start/end address incorrect!", "Message")
                     Exit Sub
                 End If
-                CurPst = StartPst
+                ' Addresses count from 0 and file positions from 1.
+                CurPst = StartPst + 1
             Else
                 mFileLen = FileLen(pFilePathName)
-                ' Whole-file mode sends from the first byte, counted from 1.
+                ' Whole-file mode sends from the first byte, address 0 at position 1.
+                StartPst = 0
                 CurPst = 1
                 mSize = mFileLen
             End If

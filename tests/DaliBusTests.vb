@@ -47,6 +47,22 @@ Public Class DaliBusTests
     End Sub
 
     <Fact>
+    Public Sub AssignRefusesAnAddressThatIsNoNumber()
+        OnDialog(Of AssignAddressFrm)(Sub(d)
+                                          d.RadAddressless.Checked = True
+                                          d.cboAddrStart.Text = "x"
+                                          d.btnOK.PerformClick()
+                                          d.radSpeAddr.Checked = True
+                                          d.cboSpeAddr.Text = ""
+                                          d.btnOK.PerformClick()
+                                          Click(d, "Cancel")
+                                      End Sub)
+        Frm.tsbtnAssignAddress.PerformClick()
+        Assert.True(Idle())
+        Assert.Equal({"Invalid address!", "Invalid address!"}, Messages)
+    End Sub
+
+    <Fact>
     Public Sub AssignAllReaddressesEveryGearFromZero()
         Scan()
         Assign("RadAll", 0)

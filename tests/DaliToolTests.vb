@@ -120,7 +120,7 @@ Public Class DaliToolTests
         Frm.cboUniAddr.SelectedIndex = 1
         Frm.btnCtrlOff.PerformClick()
         Assert.True(WaitFor(Function() Frm.dgMonitor.Rows.Count = 1))
-        Assert.Equal({"Unicast control", "03 00", "2", "Off"}, {Cell(Frm.dgMonitor, 0, 1), Cell(Frm.dgMonitor, 0, 3), Cell(Frm.dgMonitor, 0, 4), Cell(Frm.dgMonitor, 0, 5)})
+        Assert.Equal({"Unicast control", "03 00", "1", "Off"}, {Cell(Frm.dgMonitor, 0, 1), Cell(Frm.dgMonitor, 0, 3), Cell(Frm.dgMonitor, 0, 4), Cell(Frm.dgMonitor, 0, 5)})
         Assert.Matches("^\d\d:\d\d:\d\d\.\d+$", Cell(Frm.dgMonitor, 0, 2))
         Scan()
         Assert.Contains("(Feedback)", Frm.dgMonitor.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(1).Value)))

@@ -57,18 +57,26 @@ Public Class TftTests
         Assert.True(WaitFor(Function() Answers.Count = 0))
         Pump(0.3)
         Assert.True(Frm.chkEnabled0.Checked)
+        ' Yes, then Cancel in the save dialog: nothing is saved, so nothing is discarded.
+        Answer("Yes", "Cancel")
+        Frm.cmdNew.PerformClick()
+        Assert.Equal("(New file)*", Frm.lblFile.Text)
+        Assert.Equal(2, CInt(Frm.txtPageIndex.Value))
         Answer("No")
         Frm.cmdNew.PerformClick()
         Assert.True(WaitFor(Function() Frm.lblFile.Text = "(New file)"))
         Assert.Equal(1, CInt(Frm.txtPageIndex.Value))
         Assert.Equal(cstSample, Captions())
+        ShowPage(2)
+        Assert.False(Frm.chkEnabled0.Checked Or Frm.chkEnabled1.Checked Or Frm.chkEnabled2.Checked)
+        ShowPage(1)
         Dim vFile As String = TempXml()
         ClickOn(Frm.chkSplit0)
         Answer("Yes")
         TypeIn(vFile)
         Frm.cmdNew.PerformClick()
         Assert.True(WaitFor(Function() File.Exists(vFile) And Frm.lblFile.Text = "(New file)"))
-        Assert.Equal(Enumerable.Repeat("The file has been changed,save it?", 3), Messages)
+        Assert.Equal(Enumerable.Repeat("The file has been changed,save it?", 4), Messages)
     End Sub
 
     <Fact>
@@ -126,6 +134,10 @@ Public Class TftTests
         Assert.True(WaitFor(Function() Not Frm.PicIco10.Image Is vIcon))
         Assert.NotSame(vNote, Frm.PicIcoNote10.Image)
         Assert.Equal(New Size(94, 76), Frm.PicIco10.Image.Size)
+        ' A blank picture: the last pixel's high byte equals the one before it.
+        Dim vData() As Byte = Nothing
+        Call New picPrintTextCls().ReadBitmapData_16Bit555(Frm.PicIco10, vData)
+        Assert.Equal(vData(vData.Length - 3), vData(vData.Length - 1))
         Dim vPicked As String = Frm.getImgCompactStr(Frm.PicIco10) & Frm.getImgCompactStr(Frm.PicIcoNote10)
         ShowPage(2)
         ShowPage(1)
@@ -162,6 +174,13 @@ Public Class TftTests
         Assert.Contains("Guest/ASC32/Room", File.ReadAllText(vFile))
         Frm.cmdNew.PerformClick()
         Assert.True(WaitFor(Function() Frm.lblFile.Text = "(New file)"))
+        ClickOn(Frm.chkEnabled0)
+        Answer("Yes", "Cancel")
+        TypeIn(vFile)
+        Frm.cmdOpen.PerformClick()
+        Assert.Equal("(New file)*", Frm.lblFile.Text)
+        Answers.Clear()
+        Answer("No")
         TypeIn(vFile)
         Frm.cmdOpen.PerformClick()
         Assert.True(WaitFor(Function() Frm.lblFile.Text = vFile))
@@ -172,18 +191,34 @@ Public Class TftTests
         File.WriteAllText(vCopy, "not xml")
         TypeIn(vCopy)
         Frm.cmdOpen.PerformClick()
-        Assert.True(WaitFor(Function() Messages.Count = 1))
-        Assert.StartsWith("Data at the root level is invalid", Messages(0))
+        Assert.True(WaitFor(Function() Messages.Count = 3))
+        Assert.StartsWith("Data at the root level is invalid", Messages(2))
     End Sub
 
     Private Function Panel(ByVal mField As String) As Integer
         Return CInt(GetType(masterFrm).Assembly.GetType("TFT40PageSetting.USBHID").GetField(mField, BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing))
     End Function
 
+    Private Sub SetPanel(ByVal mField As String, ByVal mValue As Integer)
+        GetType(masterFrm).Assembly.GetType("TFT40PageSetting.USBHID").GetField(mField, BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, mValue)
+    End Sub
+
     <Fact>
     Public Sub DownloadSendsThePagesAndThenOnlyWhatThePanelLacks()
         Dim vTmp As String = Path.Combine(Application.StartupPath, "downloadTmpTFT.xml")
         File.Delete(vTmp)
+        ' A caption on page 1's fourth section, which only a page file can set.
+        Dim vFile As String = TempXml(), vPages As New Xml.XmlDocument
+        TypeIn(vFile)
+        Frm.cmdSave.PerformClick()
+        vPages.Load(vFile)
+        Dim vRec As Xml.XmlNode = vPages.GetElementsByTagName("TFT_page_rec")(3)
+        vRec("pSecMainType").InnerText = "3" : vRec("pSectionAType").InnerText = "1" : vRec("pCaptionAText").InnerText = "Hall"
+        vPages.Save(vFile)
+        TypeIn(vFile)
+        Frm.cmdOpen.PerformClick()
+        ' A panel that has never been given an index reports FF FF FF FF.
+        SetPanel("pPanelId", -1)
         Frm.cmdDownload.PerformClick()
         Assert.True(WaitFor(Function() Frm.PB.Visible, 10))
         Assert.True(WaitFor(Function() Messages.Count > 0, 180))
@@ -191,10 +226,10 @@ Public Class TftTests
         Assert.False(Frm.PB.Visible)
         Dim vDoc As New Xml.XmlDocument
         vDoc.Load(vTmp)
-        Assert.Equal(8, vDoc.GetElementsByTagName("capData").Count)
+        Assert.Equal(10, vDoc.GetElementsByTagName("capData").Count)
         Assert.Equal(1, Panel("pPanelFlow"))
         Assert.NotEqual(0, Panel("pPanelId"))
-        GetType(masterFrm).Assembly.GetType("TFT40PageSetting.USBHID").GetField("pLoadBlocks", BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, 0)
+        SetPanel("pLoadBlocks", 0)
         Frm.cmdDownload.PerformClick()
         Assert.True(WaitFor(Function() Messages.Count > 1, 60))
         Assert.Equal("Download complete!", Messages(1))
@@ -221,6 +256,10 @@ Public Class TftTests
     Public Sub ExitAsksToSaveAChangedFile()
         ClickOn(Frm.chkEnabled0)
         Answer("Cancel")
+        Frm.cmdExit.PerformClick()
+        Pump(0.5)
+        Assert.False(Frm.IsDisposed)
+        Answer("Yes", "Cancel")
         Frm.cmdExit.PerformClick()
         Pump(0.5)
         Assert.False(Frm.IsDisposed)

@@ -45,24 +45,31 @@ Public Class UpgradeTests
         Assert.Equal("1600 Byte", Frm.lblFileByteCount.Text)
     End Sub
 
+    ''' <summary>Updates on a fresh connection and checks the blocks sent.</summary>
+    Private Sub Update(ByVal mBlocks As String)
+        Dim vCount As Integer = Messages.Count
+        If Frm.cmdLookUp.ImageKey = "ON" Then Frm.cmdLookUp.PerformClick()
+        Connect()
+        Frm.cmdUpdate.PerformClick()
+        Assert.True(WaitFor(Function() Messages.Count = vCount + 1, 30))
+        Assert.Equal("Update complete!", Messages(vCount))
+        Assert.Equal(mBlocks, Frm.lblSendCount.Text)
+    End Sub
+
     <Fact>
     Public Sub UpdateSendsTheWholeFileOrTheSplitRange()
         Connect()
         SelectFile()
-        Frm.cmdUpdate.PerformClick()
-        Assert.True(WaitFor(Function() Messages.Count = 1, 30))
-        Assert.Equal("Update complete!", Messages(0))
-        Assert.Equal("32", Frm.lblSendCount.Text)
+        Update("32")
         Assert.False(Frm.cmdUpdate.Enabled)
-        Frm.cmdLookUp.PerformClick()
-        Connect()
         Frm.chkSplit.Checked = True
-        Frm.txtAddrStart.Text = "8000010"
+        Frm.txtAddrStart.Text = "8000000"
         Frm.txtAddrEnd.Text = "8000100"
-        Frm.cmdUpdate.PerformClick()
-        Assert.True(WaitFor(Function() Messages.Count = 2, 30))
-        Assert.Equal("Update complete!", Messages(1))
-        Assert.Equal("5", Frm.lblSendCount.Text)
+        Update("6")
+        Frm.txtAddrStart.Text = "8000010"
+        Update("5")
+        Frm.chkSplit.Checked = False
+        Update("32")
     End Sub
 
     <Fact>
