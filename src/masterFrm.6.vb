@@ -212,7 +212,7 @@ Partial Public Class masterFrm
         ' Keeps the last three digits of timeGetTime's value as a millisecond part. A value under
         ' 100 gives fewer digits, so the result is shorter.
         Time = Microsoft.VisualBasic.Right(Time, 3)
-        ' Local time is taken as UTC before the seconds are counted.
+        ' Local time is converted to UTC before the seconds are counted.
         GetUnixTime_ms = DateDiff("s", "1970-1-1 0:0:0", Now.ToUniversalTime()) & Time
     End Function
 
