@@ -288,7 +288,7 @@ L0:
             gMsgErr("Please select the record in the device list box on the left", "Message")
             Exit Sub
         End If
-        mAddr = dgDevice.Rows(dgDevice.CurrentRow.Index).Cells(0).Value
+        mAddr = dgDevice.Rows(dgDevice.CurrentRow.Index).Cells(eDevCol.Addr_).Value
 
         DaLiCommandExe(mAddr, eDaLiCmd.GetStatus, eDaLiCmdType.DaLi_Command, True)
     End Sub
@@ -301,7 +301,7 @@ L0:
             End If
             Exit Sub
         End If
-        CurStu.cmdFinal = &H8001
+        CurStu.cmdFinal = eFinalCmd.Null_
         tStatus = DaLiCommandExe(0, eDaLiCmd.GetVersionNumber, eDaLiCmdType.DaLi_Command)
         If Not tStatus Then
             Exit Sub
@@ -424,7 +424,7 @@ L0:
             beginScanType()
         Else
             TSPB1.Value = pCurRowIndex
-            mAddr = dgDevice.Rows(pCurRowIndex).Cells(0).Value
+            mAddr = dgDevice.Rows(pCurRowIndex).Cells(eDevCol.Addr_).Value
             DaLiCommandExe(mAddr, eDaLiCmd.GetStatus, eDaLiCmdType.DaLi_Command, True, True)
         End If
     End Sub
@@ -462,7 +462,7 @@ L0:
             Exit Sub
         End If
         If dgDevice.CurrentRow Is Nothing Then Exit Sub
-        mShortAddr = dgDevice.CurrentRow.Cells(0).Value
+        mShortAddr = dgDevice.CurrentRow.Cells(eDevCol.Addr_).Value
 DefShortAddr:
         ' InputBox returns an empty string on Cancel, which exits below. Every other bad entry
         ' re-prompts, including an unchanged address.
@@ -490,7 +490,7 @@ DefShortAddr:
         txtDeviceShortAddr.Tag = mShortAddr
         If MsgBox("Change address " & txtDeviceShortAddr.Tag & "  to address " & mShortAddr_Des, MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Confirm") = MsgBoxResult.No Then Exit Sub
         CurStu.isScan = False
-        CurStu.cmdFinal = 128
+        CurStu.cmdFinal = eDaLiCmd.UpdateDTR_asAddr
         CurStu.addr_ = txtDeviceShortAddr.Tag
         CurStu.DTR_ = mShortAddr_Des
         ' The sequence starts with VerifyShortAddr on the new address. addr_ keeps the old address
@@ -500,8 +500,8 @@ DefShortAddr:
 
     Private Sub dgDevice_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgDevice.SelectionChanged
         If dgDevice.CurrentRow Is Nothing Then Exit Sub
-        If dgDevice.Rows(dgDevice.CurrentRow.Index).Cells(0).Value Is Nothing Then Exit Sub
-        cboUniAddr.Text = dgDevice.Rows(dgDevice.CurrentRow.Index).Cells(0).Value
+        If dgDevice.Rows(dgDevice.CurrentRow.Index).Cells(eDevCol.Addr_).Value Is Nothing Then Exit Sub
+        cboUniAddr.Text = dgDevice.Rows(dgDevice.CurrentRow.Index).Cells(eDevCol.Addr_).Value
         txtDeviceShortAddr.Text = cboUniAddr.Text
         txtDeviceShortAddr.Tag = cboUniAddr.Text
     End Sub
@@ -513,7 +513,7 @@ DefShortAddr:
             TSPB1.Visible = False
         Else
             TSPB1.Value = pCurRowIndex
-            mAddr = dgDevice.Rows(pCurRowIndex).Cells(0).Value
+            mAddr = dgDevice.Rows(pCurRowIndex).Cells(eDevCol.Addr_).Value
             DaLiCommandExe(mAddr, eDaLiCmd.GetDeviceType, eDaLiCmdType.DaLi_Command, True, True)
 
         End If
@@ -557,7 +557,7 @@ DefShortAddr:
             gMsgErr("Please select the record in the device list box on the left", "Message")
             Exit Sub
         End If
-        mAddr = dgDevice.Rows(dgDevice.CurrentRow.Index).Cells(0).Value
+        mAddr = dgDevice.Rows(dgDevice.CurrentRow.Index).Cells(eDevCol.Addr_).Value
         txtDeviceShortAddr.Tag = mAddr
         If txtDeviceShortAddr.Tag.ToString = "" Then
             gMsgErr("Select device first.", "Message")
@@ -585,14 +585,14 @@ DefShortAddr:
                 End If
                 If MsgBox("Change address " & txtDeviceShortAddr.Tag & "  to address " & txtDeviceShortAddr.Text, MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Confirm") = MsgBoxResult.No Then Exit Sub
                 CurStu.isScan = False
-                CurStu.cmdFinal = 128
+                CurStu.cmdFinal = eDaLiCmd.UpdateDTR_asAddr
                 CurStu.addr_ = txtDeviceShortAddr.Tag
                 CurStu.DTR_ = mValue
                 DaLiCommandSpecialExe(eDaLiSpecialCmdAddr.VerifyShortAddr, mValue, eDaLiCmdType.DaLi_Command)
             Case btnDelDeviceAddr.Name
                 If MsgBox("Delete address " + txtDeviceShortAddr.Text, MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Confirm") = MsgBoxResult.No Then Exit Sub
                 CurStu.isScan = False
-                CurStu.cmdFinal = 128
+                CurStu.cmdFinal = eDaLiCmd.UpdateDTR_asAddr
                 CurStu.addr_ = txtDeviceShortAddr.Text
                 ' In DALI, 255 stored as a short address leaves the device unaddressed, which
                 ' deletes its address.
@@ -605,7 +605,7 @@ DefShortAddr:
     Private Function Dali_UpdateAddrPro(ByVal AddrSource As Byte, ByVal AddrPurpose As Byte) As Boolean
         CurStu.isScan = False
         CurStu.cmdTop = 0
-        CurStu.cmdFinal = 128
+        CurStu.cmdFinal = eDaLiCmd.UpdateDTR_asAddr
         CurStu.addr_ = AddrSource
         CurStu.DTR_ = AddrPurpose
         DaLiCommandSpecialExe(eDaLiSpecialCmdAddr.SaveToDTR_Addr, AddrPurpose, eDaLiCmdType.DaLi_Command)
@@ -681,8 +681,8 @@ DefShortAddr:
     End Sub
     Public Sub AssignAddressBeforeDelAllAddrPro()
         CurStu.isScan = False
-        CurStu.cmdTop = &HA9
-        CurStu.cmdFinal = 128
+        CurStu.cmdTop = eDaLiSpecialCmdAddr.Compare_
+        CurStu.cmdFinal = eDaLiCmd.UpdateDTR_asAddr
         ' Address 255 is broadcast, so every device on the bus receives DTR 255.
         CurStu.addr_ = 255
         CurStu.DTR_ = 255

@@ -22,7 +22,7 @@ Partial Public Class masterFrm
         CurStu.cmdFinal = 0
         CurStu.ExeCount = 0
         CurStu.BeginAssign = True
-        CurStu.cmdFinal = 169
+        CurStu.cmdFinal = eDaLiSpecialCmdAddr.Compare_
         ' All search bounds and flags are set before Dali_Terminate, so the exchange it starts
         ' sees them.
         Dali_Terminate()
@@ -46,7 +46,7 @@ Partial Public Class masterFrm
         While mTmpAddr <= 63
             mHasAddr = False
             For i = 0 To dgDevice.Rows.Count - 1
-                If mTmpAddr = dgDevice.Rows(i).Cells(0).Value Then
+                If mTmpAddr = dgDevice.Rows(i).Cells(eDevCol.Addr_).Value Then
                     mHasAddr = True
                     Exit For
                 End If
@@ -82,8 +82,8 @@ L0:
 
     'Scan the device before assigning the address
     Public Sub scanDeviceBeforeAssign()
-        CurStu.cmdTop = 185
-        CurStu.cmdFinal = 185
+        CurStu.cmdTop = eDaLiSpecialCmdAddr.VerifyShortAddr
+        CurStu.cmdFinal = eDaLiSpecialCmdAddr.VerifyShortAddr
         CurStu.ExeCount = 0
         CurStu.BeginAssign = False
         ' Unlike scanDeviceList, this leaves CurStu.addr_ as it is while still initialising from
@@ -93,8 +93,8 @@ L0:
 
     'Scan Device List
     Private Sub scanDeviceList()
-        CurStu.cmdTop = 185
-        CurStu.cmdFinal = 185
+        CurStu.cmdTop = eDaLiSpecialCmdAddr.VerifyShortAddr
+        CurStu.cmdFinal = eDaLiSpecialCmdAddr.VerifyShortAddr
         CurStu.ExeCount = 0
         CurStu.addr_ = 0
         CurStu.BeginAssign = False
@@ -204,7 +204,7 @@ L0:
         CurStu.Index = 0
         CurStu.ExeCount = 0
         ' Column 0 of the device grid holds the short address.
-        CurStu.addr_ = dgDevice.Rows(dgDevice.CurrentRow.Index).Cells(0).Value
+        CurStu.addr_ = dgDevice.Rows(dgDevice.CurrentRow.Index).Cells(eDevCol.Addr_).Value
         AddGroupPro()
     End Sub
 
@@ -245,7 +245,7 @@ L0:
         ClearGroupValue()
         Me.Cursor = Cursors.WaitCursor
         CurStu.Index = 0
-        CurStu.addr_ = dgDevice.Rows(dgDevice.CurrentRow.Index).Cells(0).Value
+        CurStu.addr_ = dgDevice.Rows(dgDevice.CurrentRow.Index).Cells(eDevCol.Addr_).Value
         DaLiCommandExe(CurStu.addr_, eDaLiCmd.GetGroup0_7, eDaLiCmdType.DaLi_Command, True)
     End Sub
 
@@ -376,8 +376,8 @@ L0:
             mDevList = getDeviceListByGroup(i)
             dgGroup.Rows.Add()
             mLastRowIndex = dgGroup.Rows.Count
-            dgGroup.Rows(mLastRowIndex - 1).Cells(0).Value = "Group " & i
-            dgGroup.Rows(mLastRowIndex - 1).Cells(1).Value = mDevList
+            dgGroup.Rows(mLastRowIndex - 1).Cells(eGroupCol.GroupNo_).Value = "Group " & i
+            dgGroup.Rows(mLastRowIndex - 1).Cells(eGroupCol.DeviceList_).Value = mDevList
         Next
     End Sub
 
@@ -495,7 +495,7 @@ L0:
         CurStu.ExeCount = 0
         CurStu.Index = 0
         CurStu.cmdFinal = cst_ScanMax
-        CurStu.addr_ = dgDevice.Rows(dgDevice.CurrentRow.Index).Cells(0).Value
+        CurStu.addr_ = dgDevice.Rows(dgDevice.CurrentRow.Index).Cells(eDevCol.Addr_).Value
         scanSceneUpdate()
     End Sub
 
@@ -566,8 +566,8 @@ L0:
         Me.Cursor = Cursors.WaitCursor
         CurStu.ExeCount = 0
         CurStu.Index = 0
-        CurStu.cmdFinal = 176
-        CurStu.addr_ = dgDevice.Rows(dgDevice.CurrentRow.Index).Cells(0).Value
+        CurStu.cmdFinal = eDaLiCmd.GetScene_
+        CurStu.addr_ = dgDevice.Rows(dgDevice.CurrentRow.Index).Cells(eDevCol.Addr_).Value
         scanSceneRead()
     End Sub
 

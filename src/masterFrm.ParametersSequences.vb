@@ -102,10 +102,10 @@ Partial Public Class masterFrm
         Me.Cursor = Cursors.WaitCursor
         CurStu.ExeCount = 0
         CurStu.Index = 0
-        CurStu.cmdFinal = &H8003
+        CurStu.cmdFinal = eFinalCmd.ReadParaSetting
         ' Column 0 of the device grid holds the address. CByte throws if it is not a number in
         ' 0..255.
-        CurStu.addr_ = CByte(dgDevice.Rows(dgDevice.CurrentRow.Index).Cells(0).Value)
+        CurStu.addr_ = CByte(dgDevice.Rows(dgDevice.CurrentRow.Index).Cells(eDevCol.Addr_).Value)
         DaLiCommandExe(CurStu.addr_, eDaLiCmd.GetVersionNumber, eDaLiCmdType.DaLi_Command, True, True, 0)
     End Sub
 
@@ -115,15 +115,14 @@ Partial Public Class masterFrm
         Me.Cursor = Cursors.WaitCursor
         CurStu.ExeCount = 0
         CurStu.Index = 0
-        CurStu.addr_ = CByte(dgDevice.Rows(dgDevice.CurrentRow.Index).Cells(0).Value)
-        ' cmdFinal is not set here because updateInitPowerOnValuePro sets it to 45.
+        CurStu.addr_ = CByte(dgDevice.Rows(dgDevice.CurrentRow.Index).Cells(eDevCol.Addr_).Value)
+        ' cmdFinal is not set here because updateInitPowerOnValuePro sets it.
         updateInitPowerOnValuePro()
     End Sub
 
     Private Sub updateInitPowerOnValuePro()
-        ' 45 is &H2D, which ReturnControlData lists as DTR save as power on level. The level
-        ' itself is sent to the DTR address below.
-        CurStu.cmdFinal = 45
+        ' The level itself is sent to the DTR address below.
+        CurStu.cmdFinal = eDaLiCmd.DTR_as_PowerOnValue_
         CurStu.cmdTop = 0
         ' Trackbar steps 0..30 map to levels 0..254, and an odd result drops to the even value
         ' below. Step 10 gives 84.67, CByte rounds that to 85, and 84 is sent. A step above 30
@@ -135,7 +134,7 @@ Partial Public Class masterFrm
 
     Private Sub updateInitFailedDimValuePro()
         ' 44 is &H2C, listed as DTR save as failure level. Scaling matches the power-on level.
-        CurStu.cmdFinal = 44
+        CurStu.cmdFinal = eDaLiCmd.DTR_as_FailureValue_
         CurStu.cmdTop = 0
         Dim pValue As Byte = CByte(traFailedDimValue.Value / 30 * 254)
         If pValue Mod 2 = 1 Then : pValue -= 1 : End If
@@ -145,7 +144,7 @@ Partial Public Class masterFrm
     Private Sub updateInitFadeTimeValuePro()
         ' 46 is &H2E, listed as DTR save as fade time. Unlike the level methods, the raw trackbar
         ' step is sent without scaling, but it is still forced even, so step 7 sends 6.
-        CurStu.cmdFinal = 46
+        CurStu.cmdFinal = eDaLiCmd.DTR_as_FadeTime_
         CurStu.cmdTop = 0
         Dim pValue As Byte = CByte(traFadeTime.Value)
         If pValue Mod 2 = 1 Then : pValue -= 1 : End If
@@ -155,7 +154,7 @@ Partial Public Class masterFrm
     Private Sub updateInitFadeRateValuePro()
         ' 47 is &H2F, listed as DTR save as fade rate. The raw step is sent and forced even, as
         ' for fade time.
-        CurStu.cmdFinal = 47
+        CurStu.cmdFinal = eDaLiCmd.DTR_as_FadeRate_
         CurStu.cmdTop = 0
         Dim pValue As Byte = CByte(traFadeRate.Value)
         If pValue Mod 2 = 1 Then : pValue -= 1 : End If
@@ -164,7 +163,7 @@ Partial Public Class masterFrm
 
     Private Sub updateInitMinDimValuePro()
         ' 43 is &H2B, listed as DTR save as min level.
-        CurStu.cmdFinal = 43
+        CurStu.cmdFinal = eDaLiCmd.DTR_as_MinValue_
         CurStu.cmdTop = 0
         Dim pValue As Byte = CByte(traMinDimValue.Value / 30 * 254)
         If pValue Mod 2 = 1 Then : pValue -= 1 : End If
@@ -173,7 +172,7 @@ Partial Public Class masterFrm
 
     Private Sub updateInitMaxDimValuePro()
         ' 42 is &H2A, listed as DTR save as max level.
-        CurStu.cmdFinal = 42
+        CurStu.cmdFinal = eDaLiCmd.DTR_as_MaxValue_
         CurStu.cmdTop = 0
         Dim pValue As Byte = CByte(traMaxDimValue.Value / 30 * 254)
         If pValue Mod 2 = 1 Then : pValue -= 1 : End If
@@ -230,7 +229,7 @@ Partial Public Class masterFrm
             If dgCommand.Rows.Count < 1 Then : Exit Sub : End If
             If _Index < 0 Then
                 _Index = 0
-                _Time = CLng(dgCommand.Rows(_Index).Cells(5).Value)
+                _Time = CLng(dgCommand.Rows(_Index).Cells(eCmdCol.Delay_).Value)
             Else
             End If
             If _Time > 0 Then : _Time -= 1 : End If
@@ -247,7 +246,7 @@ Partial Public Class masterFrm
                     ' run starts at row 0 too.
                     _Index = -1 : If Not ChkCycle.Checked Then AutoRunPro("1")
                 Else
-                    _Time = CLng(dgCommand.Rows(_Index).Cells(5).Value)
+                    _Time = CLng(dgCommand.Rows(_Index).Cells(eCmdCol.Delay_).Value)
                 End If
             End If
         End If
@@ -258,13 +257,13 @@ Partial Public Class masterFrm
         ' Columns 7 and 8 hold the raw address and command bytes written by AddCommand, and column
         ' 6 holds the command index. The implicit Byte conversion throws if a cell holds anything
         ' outside 0..255.
-        mAddr = dgCommand.Rows(mRowIndex).Cells(7).Value
-        mValue = dgCommand.Rows(mRowIndex).Cells(8).Value
-        mCmd_index = dgCommand.Rows(mRowIndex).Cells(6).Value  'Command index
+        mAddr = dgCommand.Rows(mRowIndex).Cells(eCmdCol.addr_in).Value
+        mValue = dgCommand.Rows(mRowIndex).Cells(eCmdCol.cmd_in).Value
+        mCmd_index = dgCommand.Rows(mRowIndex).Cells(eCmdCol.cmd_index).Value  'Command index
         ' Index 0 sends the Value column (cell 3) as a level instead of sending the command byte.
         If mCmd_index = 0 Then 'Set the OFF/MAX/MIN value
             Dim mIndex As Byte
-            mIndex = dgCommand.Rows(mRowIndex).Cells(3).Value
+            mIndex = dgCommand.Rows(mRowIndex).Cells(eCmdCol.Value_).Value
             DaLiCommandExe(mAddr, mIndex, eDaLiCmdType.Brightness_value, False, False, 0)
         Else
             ' Indexes 8..23 are sixteen scene entries. The last argument is the scene number
@@ -415,14 +414,14 @@ Partial Public Class masterFrm
         ' address, 5 description. Changing the grid's column order changes what lands where.
         Me.dgMonitor.Rows.Add()
         mRowList = Me.dgMonitor.Rows.Count - 1
-        Me.dgMonitor.Rows(mRowList).Cells(0).Value = mRowList + 1
-        Me.dgMonitor.Rows(mRowList).Cells(1).Value = _Type
+        Me.dgMonitor.Rows(mRowList).Cells(eMonitorCol.index_).Value = mRowList + 1
+        Me.dgMonitor.Rows(mRowList).Cells(eMonitorCol.Type_).Value = _Type
         ' pMS is appended unpadded, so the time ends in ".2" or ".15" depending on the count.
-        Me.dgMonitor.Rows(mRowList).Cells(2).Value = pStrTime & pMS
-        Me.dgMonitor.Rows(mRowList).Cells(3).Value = gPreAddZero(Hex(mAddr), 2) & " " & gPreAddZero(Hex(mCmd), 2)
-        Me.dgMonitor.Rows(mRowList).Cells(5).Value = _DescCmd
+        Me.dgMonitor.Rows(mRowList).Cells(eMonitorCol.Time_).Value = pStrTime & pMS
+        Me.dgMonitor.Rows(mRowList).Cells(eMonitorCol.Content_).Value = gPreAddZero(Hex(mAddr), 2) & " " & gPreAddZero(Hex(mCmd), 2)
+        Me.dgMonitor.Rows(mRowList).Cells(eMonitorCol.Property_).Value = _DescCmd
         'update the address
-        Me.dgMonitor.Rows(mRowList).Cells(4).Value = _Addr
+        Me.dgMonitor.Rows(mRowList).Cells(eMonitorCol.Addr_).Value = _Addr
         Me.dgMonitor.FirstDisplayedScrollingRowIndex = mRowList
     End Sub
 
@@ -430,9 +429,8 @@ Partial Public Class masterFrm
     Private Sub btnAllAddr_Click(sender As System.Object, e As System.EventArgs) Handles btnAllAddr.Click
         If (CurStu.DevStatus = eDevStatus.disConnected) Then : gMsgErr("Connection disconnected", "Message") : Exit Sub : End If
         If MsgBox("Delete all address ", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Confirm") = MsgBoxResult.No Then : Exit Sub : End If
-        ' cmdFinal 128 is &H80, which ReturnControlData lists as DTR as short address. &HFF goes
-        ' into DTR first. This only runs after the confirmation above.
-        CurStu.isScan = False : CurStu.cmdTop = 0 : CurStu.cmdFinal = 128 : CurStu.addr_ = &HFF : CurStu.DTR_ = &HFF
+        ' &HFF goes into DTR first. This only runs after the confirmation above.
+        CurStu.isScan = False : CurStu.cmdTop = 0 : CurStu.cmdFinal = eDaLiCmd.UpdateDTR_asAddr : CurStu.addr_ = &HFF : CurStu.DTR_ = &HFF
         DaLiCommandSpecialExe(eDaLiSpecialCmdAddr.SaveToDTR_Addr, &HFF, eDaLiCmdType.DaLi_Command, False, False) 'Delete All Addr
     End Sub
 
@@ -451,16 +449,16 @@ Partial Public Class masterFrm
         Else
             If dgCommand.CurrentRow Is Nothing Then : Exit Sub : Else : _Index = dgCommand.CurrentRow.Index : End If
         End If
-        dgCommand.Rows(_Index).Cells(0).Value = _Index + 1
-        dgCommand.Rows(_Index).Cells(1).Value = mType
-        dgCommand.Rows(_Index).Cells(2).Value = mAddr
-        dgCommand.Rows(_Index).Cells(3).Value = mValue
-        dgCommand.Rows(_Index).Cells(4).Value = mCommand
+        dgCommand.Rows(_Index).Cells(eCmdCol.ID_).Value = _Index + 1
+        dgCommand.Rows(_Index).Cells(eCmdCol.Type_).Value = mType
+        dgCommand.Rows(_Index).Cells(eCmdCol.Addr_).Value = mAddr
+        dgCommand.Rows(_Index).Cells(eCmdCol.Value_).Value = mValue
+        dgCommand.Rows(_Index).Cells(eCmdCol.Commnad_).Value = mCommand
         ' AutoControlPro reads the delay as a count of timer ticks.
-        dgCommand.Rows(_Index).Cells(5).Value = mDelay
-        dgCommand.Rows(_Index).Cells(6).Value = mCmd_index
-        dgCommand.Rows(_Index).Cells(7).Value = mAddr_in
-        dgCommand.Rows(_Index).Cells(8).Value = mCmd_in
+        dgCommand.Rows(_Index).Cells(eCmdCol.Delay_).Value = mDelay
+        dgCommand.Rows(_Index).Cells(eCmdCol.cmd_index).Value = mCmd_index
+        dgCommand.Rows(_Index).Cells(eCmdCol.addr_in).Value = mAddr_in
+        dgCommand.Rows(_Index).Cells(eCmdCol.cmd_in).Value = mCmd_in
     End Sub
     'edit command
     Private Sub btnEditCMD_Click(sender As System.Object, e As System.EventArgs) Handles btnEditCMD.Click
@@ -469,11 +467,11 @@ Partial Public Class masterFrm
     Private Sub editCommand()
         If dgCommand.CurrentRow Is Nothing Then : gMsgErr("Please select the record first", "Message") : Exit Sub : End If
         ' Cells go to showData in the order 1, 5, 6, 2, 3.
-        AddCommandFrm.showData(dgCommand.Rows(dgCommand.CurrentRow.Index).Cells(1).Value, _
-                                dgCommand.Rows(dgCommand.CurrentRow.Index).Cells(5).Value, _
-                                dgCommand.Rows(dgCommand.CurrentRow.Index).Cells(6).Value, _
-                                dgCommand.Rows(dgCommand.CurrentRow.Index).Cells(2).Value, _
-                                dgCommand.Rows(dgCommand.CurrentRow.Index).Cells(3).Value)
+        AddCommandFrm.showData(dgCommand.Rows(dgCommand.CurrentRow.Index).Cells(eCmdCol.Type_).Value, _
+                                dgCommand.Rows(dgCommand.CurrentRow.Index).Cells(eCmdCol.Delay_).Value, _
+                                dgCommand.Rows(dgCommand.CurrentRow.Index).Cells(eCmdCol.cmd_index).Value, _
+                                dgCommand.Rows(dgCommand.CurrentRow.Index).Cells(eCmdCol.Addr_).Value, _
+                                dgCommand.Rows(dgCommand.CurrentRow.Index).Cells(eCmdCol.Value_).Value)
         AddCommandFrm.ShowDialog()
     End Sub
 
@@ -498,7 +496,7 @@ Partial Public Class masterFrm
     'Refresh the command id of the command grid is sequence from 1
     Private Sub refreshCmdID()
         For _Temp As Integer = 0 To Me.dgCommand.Rows.Count - 1
-            dgCommand.Rows(_Temp).Cells(0).Value = _Temp + 1
+            dgCommand.Rows(_Temp).Cells(eCmdCol.ID_).Value = _Temp + 1
         Next
     End Sub
 

@@ -45,10 +45,10 @@ Partial Public Class masterFrm
                 ' others run the read and write chains further down.
                 If CurStu.isSpecialCmd Then
                     Select Case CurStu.CurrCmd
-                        Case 163
+                        Case eDaLiSpecialCmdAddr.SaveToDTR_Addr
                             '初始化结果，发送给当前设备读取 初始话后的状态：即27power on status
                             Select Case CurStu.cmdFinal
-                                Case 128
+                                Case eDaLiCmd.UpdateDTR_asAddr
                                     '新地址下发起读取状态
                                     DaLiCommandExe(txtDeviceShortAddr.Tag, eDaLiCmd.GetDTR_value, eDaLiCmdType.DaLi_Command, True, False, 0)
                                 Case cst_ScanMax
@@ -63,9 +63,9 @@ Partial Public Class masterFrm
                                     DaLiCommandExe(CurStu.addr_, eDaLiCmd.GetDTR_value, eDaLiCmdType.DaLi_Command, True, False, 0)
                             End Select
 
-                        Case 185 '分配新地址,DTR_value
+                        Case eDaLiSpecialCmdAddr.VerifyShortAddr '分配新地址,DTR_value
                             Select Case CurStu.cmdFinal
-                                Case 169 '存储，
+                                Case eDaLiSpecialCmdAddr.Compare_ '存储，
                                     ' The count and the new device row change only on a reply of
                                     ' 255. pProgramAddr is incremented after addDevice, so the row
                                     ' gets the address that was just programmed.
@@ -99,7 +99,7 @@ Partial Public Class masterFrm
                                         End If
                                         scanDeviceAddr()
 
-                                    ElseIf CurStu.cmdFinal = 128 Then
+                                    ElseIf CurStu.cmdFinal = eDaLiCmd.UpdateDTR_asAddr Then
                                         ' A reply at the target address means it is taken, so the
                                         ' change is refused. Only silence lets the update proceed.
                                         If CurStu.DaliIsReturn Then
@@ -110,7 +110,7 @@ Partial Public Class masterFrm
                                     End If
                             End Select
 
-                        Case 165
+                        Case eDaLiSpecialCmdAddr.Initialise_
                             ' These steps are each sent twice. The first reply re-sends the step
                             ' and the second moves on, so ExeCount must be 0 when the step begins.
                             If CurStu.ExeCount = 0 Then
@@ -118,9 +118,9 @@ Partial Public Class masterFrm
                                 Dali_Initialise(CurStu.addr_)
                             Else
                                 CurStu.ExeCount = 0
-                                ' cmdFinal 185 means this sequence began as an address scan. Any
+                                ' cmdFinal VerifyShortAddr means this sequence began as an address scan. Any
                                 ' other value continues into the random-address search.
-                                If CurStu.cmdFinal = 185 Then
+                                If CurStu.cmdFinal = eDaLiSpecialCmdAddr.VerifyShortAddr Then
 
                                     ScanDeviceAddrPro()
                                 Else
@@ -128,7 +128,7 @@ Partial Public Class masterFrm
                                 End If
                             End If
 
-                        Case 167
+                        Case eDaLiSpecialCmdAddr.Randomise_
                             If CurStu.ExeCount = 0 Then
                                 CurStu.ExeCount = CurStu.ExeCount + 1
                                 Dali_Random()
@@ -137,7 +137,7 @@ Partial Public Class masterFrm
                                 Dali_SearchAddrH(pCurSearchAddr2)
                             End If
 
-                        Case 177
+                        Case eDaLiSpecialCmdAddr.SearchAddrH
                             If CurStu.Cancel_ Then
                                 CurStu.ExeCount = 0
                                 Dali_Terminate()
@@ -154,7 +154,7 @@ Partial Public Class masterFrm
                                 CurStu.ExeCount = 0
                                 Dali_SearchAddrM(pCurSearchAddr2)
                             End If
-                        Case 179
+                        Case eDaLiSpecialCmdAddr.SearchAddrM
                             ' Same repeat rule as the step above: a negative ExeCount re-sends,
                             ' and zero moves on to the low part.
                             If CurStu.ExeCount < 0 Then
@@ -164,7 +164,7 @@ Partial Public Class masterFrm
                             End If
                             CurStu.ExeCount = 0
                             Dali_SearchAddrL(pCurSearchAddr2)
-                        Case 181
+                        Case eDaLiSpecialCmdAddr.SearchAddrL
                             ' Same repeat rule. After the low part is sent, a compare follows with
                             ' ExeCount at 0, which the retry count in the compare reply depends
                             ' on.
@@ -176,7 +176,7 @@ Partial Public Class masterFrm
                             CurStu.ExeCount = 0
                             CurStu.ExeCount = 0
                             Dali_Compare()
-                        Case 169
+                        Case eDaLiSpecialCmdAddr.Compare_
                             If CurStu.Cancel_ Then
                                 CurStu.ExeCount = 0
                                 Dali_Terminate()
@@ -235,7 +235,7 @@ Partial Public Class masterFrm
                                 End If
                             End If
 
-                        Case 183
+                        Case eDaLiSpecialCmdAddr.ProgramAddr_
                             If CurStu.ExeCount = 0 Then
                                 CurStu.ExeCount = CurStu.ExeCount + 1
                                 Dali_ProgramAddr(pProgramAddr)
@@ -244,7 +244,7 @@ Partial Public Class masterFrm
                                 DaLiCommandSpecialExe(eDaLiSpecialCmdAddr.VerifyShortAddr, pProgramAddr, eDaLiCmdType.DaLi_Command, True, False)
                             End If
 
-                        Case 171
+                        Case eDaLiSpecialCmdAddr.WithDraw_
                             If CurStu.ExeCount = 0 Then
                                 CurStu.ExeCount = CurStu.ExeCount + 1
                                 Dali_WithDraw()
@@ -266,7 +266,7 @@ Partial Public Class masterFrm
                         ' The terminate is sent twice as well. When BeginAssign is set, it is
                         ' cleared and one Initialise follows. Otherwise the busy UI is restored,
                         ' and the status scan starts only if the run was not cancelled.
-                        Case 161
+                        Case eDaLiSpecialCmdAddr.Terminate_Addr
                             If CurStu.ExeCount = 0 Then
                                 CurStu.ExeCount = 1
                                 Dali_Terminate()
@@ -290,12 +290,12 @@ Partial Public Class masterFrm
                             End If
                     End Select
                 Else
-                    ' Reads with cmdFinal 32771 form a chain: version, current, power-on, failure,
+                    ' Reads with cmdFinal ReadParaSetting form a chain: version, current, power-on, failure,
                     ' fade, min, max, physical min. Each answered read requests the next one, and
                     ' the first unanswered read stops the chain with "Fail".
                     Select Case CurStu.CurrCmd
-                        Case 151
-                            If CurStu.cmdFinal = 32769 Then
+                        Case eDaLiCmd.GetVersionNumber
+                            If CurStu.cmdFinal = eFinalCmd.Null_ Then
                                 CurStu.CmdStaus = eCmdStatus.Free
                                 CurStu.DevStatus = eDevStatus.Connected
                                 SetCtlStu()
@@ -304,7 +304,7 @@ Partial Public Class masterFrm
                                 CurStu.readUsbData = True
                                 TimerReadCash.Enabled = True
                                 TimContent.Tag = ""
-                            ElseIf CurStu.cmdFinal = 32771 Then
+                            ElseIf CurStu.cmdFinal = eFinalCmd.ReadParaSetting Then
                                 If CurStu.DaliIsReturn Then
                                     txtEdition.Text = ""
                                     txtEdition.Refresh()
@@ -319,7 +319,7 @@ Partial Public Class masterFrm
                                     gMsgErr("Fail", "Message")
                                 End If
                             End If
-                        Case 32
+                        Case eDaLiCmd.Reset_dimming
                             If CurStu.ExeCount = 0 Then
                                 CurStu.ExeCount = CurStu.ExeCount + 1
                                 DaLiCommandExe(CurStu.addr_, eDaLiCmd.Reset_dimming, eDaLiCmdType.DaLi_Command, False, False, 0)
@@ -327,8 +327,8 @@ Partial Public Class masterFrm
                                 gMsgOK("OK", "Message")
                             End If
 
-                        Case 160
-                            If CurStu.cmdFinal = 32771 Then
+                        Case eDaLiCmd.ValueCurrent_
+                            If CurStu.cmdFinal = eFinalCmd.ReadParaSetting Then
                                 If CurStu.DaliIsReturn Then
                                     txtCurDimValue.Text = ""
                                     txtCurDimValue.Refresh()
@@ -344,8 +344,8 @@ Partial Public Class masterFrm
                                 End If
                             End If
 
-                        Case 163
-                            If CurStu.cmdFinal = 32771 Then
+                        Case eDaLiCmd.ValuePowerUp_
+                            If CurStu.cmdFinal = eFinalCmd.ReadParaSetting Then
                                 If CurStu.DaliIsReturn Then
                                     txtPowerOnDimValue.Text = ""
                                     txtPowerOnDimValue.Refresh()
@@ -357,8 +357,8 @@ Partial Public Class masterFrm
                                 End If
                             End If
 
-                        Case 164
-                            If CurStu.cmdFinal = 32771 Then
+                        Case eDaLiCmd.ValueFailuer_
+                            If CurStu.cmdFinal = eFinalCmd.ReadParaSetting Then
                                 If CurStu.DaliIsReturn Then
                                     txtFailedDimValue.Text = ""
                                     txtFailedDimValue.Refresh()
@@ -370,8 +370,8 @@ Partial Public Class masterFrm
                                 End If
                             End If
 
-                        Case 165
-                            If CurStu.cmdFinal = 32771 Then
+                        Case eDaLiCmd.FadeTimeRate_
+                            If CurStu.cmdFinal = eFinalCmd.ReadParaSetting Then
                                 If CurStu.DaliIsReturn Then
                                     txtFadeTime.Text = ""
                                     txtFadeRate.Text = ""
@@ -389,8 +389,8 @@ Partial Public Class masterFrm
                                 End If
                             End If
 
-                        Case 162
-                            If CurStu.cmdFinal = 32771 Then
+                        Case eDaLiCmd.ValueMin_
+                            If CurStu.cmdFinal = eFinalCmd.ReadParaSetting Then
                                 If CurStu.DaliIsReturn Then
                                     txtMinDimValue.Text = ""
                                     txtMinDimValue.Refresh()
@@ -402,8 +402,8 @@ Partial Public Class masterFrm
                                 End If
                             End If
 
-                        Case 161
-                            If CurStu.cmdFinal = 32771 Then
+                        Case eDaLiCmd.ValueMax_
+                            If CurStu.cmdFinal = eFinalCmd.ReadParaSetting Then
                                 If CurStu.DaliIsReturn Then
                                     txtMaxDimValue.Text = ""
                                     txtMaxDimValue.Refresh()
@@ -415,8 +415,8 @@ Partial Public Class masterFrm
                                 End If
                             End If
 
-                        Case 154
-                            If CurStu.cmdFinal = 32771 Then
+                        Case eDaLiCmd.ValuePhyscMin_
+                            If CurStu.cmdFinal = eFinalCmd.ReadParaSetting Then
                                 If CurStu.DaliIsReturn Then
                                     Me.txtMinPhyscDimValue.Text = ""
                                     txtMinPhyscDimValue.Refresh()
@@ -430,37 +430,37 @@ Partial Public Class masterFrm
 
                             End If
 
-                        Case 144
+                        Case eDaLiCmd.GetStatus
                             '只扫描状态
                             If CurStu.isScan Then
                                 If CurStu.DaliIsReturn Then
                                     ' During a scan the row comes from pCurRowIndex, and the scan
                                     ' always advances to the next row whether or not a reply
                                     ' arrived.
-                                    If dgDevice.Rows.Count > 0 Then dgDevice.Rows(pCurRowIndex).Cells(1).Value = statusSimple(CurStu.DaliReturn)
+                                    If dgDevice.Rows.Count > 0 Then dgDevice.Rows(pCurRowIndex).Cells(eDevCol.Status_).Value = statusSimple(CurStu.DaliReturn)
                                 End If
                                 pCurRowIndex = pCurRowIndex + 1
                                 pCurFindIndex = 0
                                 scanDeviceStatus()
                             Else
                                 If CurStu.DaliIsReturn Then
-                                    If dgDevice.CurrentRow IsNot Nothing Then dgDevice.Rows(dgDevice.CurrentRow.Index).Cells(1).Value = statusSimple(CurStu.DaliReturn) '更新扫描到的状态
+                                    If dgDevice.CurrentRow IsNot Nothing Then dgDevice.Rows(dgDevice.CurrentRow.Index).Cells(eDevCol.Status_).Value = statusSimple(CurStu.DaliReturn) '更新扫描到的状态
                                     showStatus(CurStu.DaliReturn)
                                 End If
                             End If
 
-                        Case 153
+                        Case eDaLiCmd.GetDeviceType
                             If CurStu.isScan Then
                                 If CurStu.DaliIsReturn Then
 
-                                    If dgDevice.CurrentRow IsNot Nothing Then dgDevice.Rows(pCurRowIndex).Cells(3).Value = getDeviceTypeDesc(CurStu.DaliReturn)
+                                    If dgDevice.CurrentRow IsNot Nothing Then dgDevice.Rows(pCurRowIndex).Cells(eDevCol.Type_).Value = getDeviceTypeDesc(CurStu.DaliReturn)
                                     '继续扫描
                                 End If
                                 pCurRowIndex = pCurRowIndex + 1
                                 pCurFindIndex = 0
                                 scanDeviceType()
                             End If
-                        Case 64
+                        Case eDaLiCmd.AddScene_
                             If CurStu.isScan Then
                                 ' Scene add and delete are each sent twice per index before
                                 ' scanSceneUpdate moves to the next index.
@@ -473,7 +473,7 @@ Partial Public Class masterFrm
                                     scanSceneUpdate()
                                 End If
                             End If
-                        Case 80
+                        Case eDaLiCmd.DelScene_
                             If CurStu.isScan Then
                                 If CurStu.ExeCount = 0 Then
                                     CurStu.ExeCount = CurStu.ExeCount + 1
@@ -484,7 +484,7 @@ Partial Public Class masterFrm
                                     scanSceneUpdate()
                                 End If
                             End If
-                        Case 176
+                        Case eDaLiCmd.GetScene_
                             If CurStu.isScan Then
                                 Dim chk_ As CheckBox = CType(getCtrlByName("chkScene" & CurStu.Index, PanScene), CheckBox)
                                 Dim tra_ As TrackBar = CType(getCtrlByName("traScene" & CurStu.Index, PanScene), TrackBar)
@@ -507,8 +507,8 @@ Partial Public Class masterFrm
                                 CurStu.Index = CurStu.Index + 1
                                 scanSceneRead()
                             End If
-                        Case 152 '分配新地址 1
-                            If CurStu.cmdFinal = 128 Then '下发命令更新dtr命令
+                        Case eDaLiCmd.GetDTR_value '分配新地址 1
+                            If CurStu.cmdFinal = eDaLiCmd.UpdateDTR_asAddr Then '下发命令更新dtr命令
                                 ' The read-back must equal DTR_*2+1 (for example, DTR_ 5 expects
                                 ' 11), or DTR_ and the reply must both be 255. Only then is the
                                 ' DTR stored as the address.
@@ -532,8 +532,8 @@ Partial Public Class masterFrm
                                     gMsgErr("Write DTR Err", "Message")
                                 End If
 
-                            ElseIf CurStu.cmdFinal = 45 Then '下发命令更新dtr命令
-                                ' For cmdFinal 42 to 47 the read-back must equal DTR_ exactly
+                            ElseIf CurStu.cmdFinal = eDaLiCmd.DTR_as_PowerOnValue_ Then '下发命令更新dtr命令
+                                ' For the DTR_as_ commands the read-back must equal DTR_ exactly
                                 ' before it is stored into the matching setting.
                                 If CurStu.DaliIsReturn And (CurStu.DTR_ = CurStu.DaliReturn) Then
                                     CurStu.ExeCount = 0
@@ -543,7 +543,7 @@ Partial Public Class masterFrm
                                     gMsgErr("Write DTR Err", "Message")
                                 End If
 
-                            ElseIf CurStu.cmdFinal = 44 Then '下发命令更新dtr命令
+                            ElseIf CurStu.cmdFinal = eDaLiCmd.DTR_as_FailureValue_ Then '下发命令更新dtr命令
                                 If CurStu.DaliIsReturn And (CurStu.DTR_ = CurStu.DaliReturn) Then
                                     CurStu.ExeCount = 0
                                     DaLiCommandExe(CurStu.addr_, eDaLiCmd.DTR_as_FailureValue_, eDaLiCmdType.DaLi_Command, False, True, 0)
@@ -551,7 +551,7 @@ Partial Public Class masterFrm
                                     Me.Cursor = Cursors.Default
                                     gMsgErr("Write DTR Err", "Message")
                                 End If
-                            ElseIf CurStu.cmdFinal = 46 Then '下发命令更新dtr命令
+                            ElseIf CurStu.cmdFinal = eDaLiCmd.DTR_as_FadeTime_ Then '下发命令更新dtr命令
                                 If CurStu.DaliIsReturn And (CurStu.DTR_ = CurStu.DaliReturn) Then
                                     CurStu.ExeCount = 0
                                     DaLiCommandExe(CurStu.addr_, eDaLiCmd.DTR_as_FadeTime_, eDaLiCmdType.DaLi_Command, False, True, 0)
@@ -559,7 +559,7 @@ Partial Public Class masterFrm
                                     Me.Cursor = Cursors.Default
                                     gMsgErr("Write DTR Err", "Message")
                                 End If
-                            ElseIf CurStu.cmdFinal = 47 Then '下发命令更新dtr命令
+                            ElseIf CurStu.cmdFinal = eDaLiCmd.DTR_as_FadeRate_ Then '下发命令更新dtr命令
                                 If CurStu.DaliIsReturn And (CurStu.DTR_ = CurStu.DaliReturn) Then
                                     CurStu.ExeCount = 0
                                     DaLiCommandExe(CurStu.addr_, eDaLiCmd.DTR_as_FadeRate_, eDaLiCmdType.DaLi_Command, False, True, 0)
@@ -567,7 +567,7 @@ Partial Public Class masterFrm
                                     Me.Cursor = Cursors.Default
                                     gMsgErr("Write DTR Err", "Message")
                                 End If
-                            ElseIf CurStu.cmdFinal = 43 Then '下发命令更新dtr命令
+                            ElseIf CurStu.cmdFinal = eDaLiCmd.DTR_as_MinValue_ Then '下发命令更新dtr命令
                                 If CurStu.DaliIsReturn And (CurStu.DTR_ = CurStu.DaliReturn) Then
                                     CurStu.ExeCount = 0
                                     DaLiCommandExe(CurStu.addr_, eDaLiCmd.DTR_as_MinValue_, eDaLiCmdType.DaLi_Command, False, True, 0)
@@ -575,7 +575,7 @@ Partial Public Class masterFrm
                                     Me.Cursor = Cursors.Default
                                     gMsgErr("Write DTR Err", "Message")
                                 End If
-                            ElseIf CurStu.cmdFinal = 42 Then '下发命令更新dtr命令
+                            ElseIf CurStu.cmdFinal = eDaLiCmd.DTR_as_MaxValue_ Then '下发命令更新dtr命令
                                 If CurStu.DaliIsReturn And (CurStu.DTR_ = CurStu.DaliReturn) Then
                                     CurStu.ExeCount = 0
                                     DaLiCommandExe(CurStu.addr_, eDaLiCmd.DTR_as_MaxValue_, eDaLiCmdType.DaLi_Command, False, True, 0)
@@ -587,7 +587,7 @@ Partial Public Class masterFrm
                         ' The write chain runs power-on, failure, fade time, fade rate, min, then
                         ' max. Each store is sent twice before the next update begins, and step 42
                         ' ends the chain.
-                        Case 45 '更新
+                        Case eDaLiCmd.DTR_as_PowerOnValue_ '更新
                             If CurStu.ExeCount > 0 Then
                                 CurStu.ExeCount = 0
                                 updateInitFailedDimValuePro()
@@ -595,7 +595,7 @@ Partial Public Class masterFrm
                                 CurStu.ExeCount = CurStu.ExeCount + 1
                                 DaLiCommandExe(CurStu.addr_, eDaLiCmd.DTR_as_PowerOnValue_, eDaLiCmdType.DaLi_Command, False, True, 0)
                             End If
-                        Case 44
+                        Case eDaLiCmd.DTR_as_FailureValue_
                             If CurStu.ExeCount > 0 Then
                                 CurStu.ExeCount = 0
                                 updateInitFadeTimeValuePro()
@@ -603,7 +603,7 @@ Partial Public Class masterFrm
                                 CurStu.ExeCount = CurStu.ExeCount + 1
                                 DaLiCommandExe(CurStu.addr_, eDaLiCmd.DTR_as_FailureValue_, eDaLiCmdType.DaLi_Command, False, True, 0)
                             End If
-                        Case 46
+                        Case eDaLiCmd.DTR_as_FadeTime_
                             If CurStu.ExeCount > 0 Then
                                 CurStu.ExeCount = 0
                                 updateInitFadeRateValuePro()
@@ -611,7 +611,7 @@ Partial Public Class masterFrm
                                 CurStu.ExeCount = CurStu.ExeCount + 1
                                 DaLiCommandExe(CurStu.addr_, eDaLiCmd.DTR_as_FadeTime_, eDaLiCmdType.DaLi_Command, False, True, 0)
                             End If
-                        Case 47
+                        Case eDaLiCmd.DTR_as_FadeRate_
                             If CurStu.ExeCount > 0 Then
                                 CurStu.ExeCount = 0
                                 updateInitMinDimValuePro()
@@ -619,7 +619,7 @@ Partial Public Class masterFrm
                                 CurStu.ExeCount = CurStu.ExeCount + 1
                                 DaLiCommandExe(CurStu.addr_, eDaLiCmd.DTR_as_FadeRate_, eDaLiCmdType.DaLi_Command, False, True, 0)
                             End If
-                        Case 43
+                        Case eDaLiCmd.DTR_as_MinValue_
                             If CurStu.ExeCount > 0 Then
                                 CurStu.ExeCount = 0
                                 updateInitMaxDimValuePro()
@@ -627,7 +627,7 @@ Partial Public Class masterFrm
                                 CurStu.ExeCount = CurStu.ExeCount + 1
                                 DaLiCommandExe(CurStu.addr_, eDaLiCmd.DTR_as_MinValue_, eDaLiCmdType.DaLi_Command, False, True, 0)
                             End If
-                        Case 42
+                        Case eDaLiCmd.DTR_as_MaxValue_
                             If CurStu.ExeCount > 0 Then
                                 CurStu.ExeCount = 0
                                 Me.Cursor = Cursors.Default
@@ -638,8 +638,8 @@ Partial Public Class masterFrm
                             End If
 
                         ' The address update is sent twice. The second reply either continues the
-                        ' assign run (cmdTop 169) or asks for a re-scan.
-                        Case 128 '分配新地址第二条，更新scene值
+                        ' assign run (cmdTop Compare_) or asks for a re-scan.
+                        Case eDaLiCmd.UpdateDTR_asAddr '分配新地址第二条，更新scene值
                             If CurStu.ExeCount = 1 Then
                                 CurStu.ExeCount = 0
                                 If CurStu.cmdTop = 169 Then
@@ -653,7 +653,7 @@ Partial Public Class masterFrm
                             End If
                         ' Groups are written one index at a time, each sent twice. Index 15 is the
                         ' last, and 16 groups in all are written.
-                        Case 96, 112
+                        Case eDaLiCmd.AddGroup_, eDaLiCmd.DelGroup_
                             If CurStu.ExeCount > 0 Then
                                 CurStu.ExeCount = 0
                                 If CurStu.Index >= 15 Then
@@ -670,7 +670,7 @@ Partial Public Class masterFrm
                         ' In a scan, 64 short addresses (0–63) are read. The groups 0–7 byte is
                         ' held in Group0_7 until the 8–15 reply arrives, and an address with no
                         ' 0–7 reply is skipped.
-                        Case 192
+                        Case eDaLiCmd.GetGroup0_7
                             If CurStu.DaliIsReturn Then
                                 If CurStu.isScan Then
                                     CurStu.Group0_7 = CurStu.DaliReturn
@@ -694,7 +694,7 @@ Partial Public Class masterFrm
                                 End If
                             End If
                         ' A missing 8–15 reply reports "Err" and stops, even during a scan.
-                        Case 193
+                        Case eDaLiCmd.GetGroup8_15
                             If CurStu.DaliIsReturn Then
                                 If CurStu.isScan Then
                                     AddDeviceRec(CurStu.Index, CurStu.Group0_7, CurStu.DaliReturn)

@@ -28,8 +28,7 @@ Partial Public Class masterFrm
     End Enum
 
     ''' <summary>
-    ''' Member order matches dgCommand's columns; saveXmlData_DeviceList reads cells 0 to 8 by
-    ''' literal index in this same order, so moving a column means changing both places.
+    ''' Member order matches dgCommand's columns.
     ''' </summary>
     Private Enum eCmdCol
         ID_
@@ -230,9 +229,9 @@ Partial Public Class masterFrm
         For i_ = 1 To dgDevice.Rows.Count
 
             pElmt = xmlDoc.CreateElement("rec_data")
-            pElmt.AppendChild(CreateField(xmlDoc, "Addr_", dgDevice.Rows(i_ - 1).Cells(0).Value))
-            pElmt.AppendChild(CreateField(xmlDoc, "Status_", dgDevice.Rows(i_ - 1).Cells(1).Value))
-            pElmt.AppendChild(CreateField(xmlDoc, "Type_", dgDevice.Rows(i_ - 1).Cells(3).Value))
+            pElmt.AppendChild(CreateField(xmlDoc, "Addr_", dgDevice.Rows(i_ - 1).Cells(eDevCol.Addr_).Value))
+            pElmt.AppendChild(CreateField(xmlDoc, "Status_", dgDevice.Rows(i_ - 1).Cells(eDevCol.Status_).Value))
+            pElmt.AppendChild(CreateField(xmlDoc, "Type_", dgDevice.Rows(i_ - 1).Cells(eDevCol.Type_).Value))
             pElmt_p.AppendChild(pElmt)
         Next
 
@@ -244,15 +243,15 @@ Partial Public Class masterFrm
         For i_ = 1 To dgCommand.Rows.Count
 
             pElmt = xmlDoc.CreateElement("rec_command_data")
-            pElmt.AppendChild(CreateField(xmlDoc, "Addr_", dgCommand.Rows(i_ - 1).Cells(2).Value))
-            pElmt.AppendChild(CreateField(xmlDoc, "addr_in", dgCommand.Rows(i_ - 1).Cells(7).Value))
-            pElmt.AppendChild(CreateField(xmlDoc, "cmd_in", dgCommand.Rows(i_ - 1).Cells(8).Value))
-            pElmt.AppendChild(CreateField(xmlDoc, "cmd_index", dgCommand.Rows(i_ - 1).Cells(6).Value))
-            pElmt.AppendChild(CreateField(xmlDoc, "Commnad_", dgCommand.Rows(i_ - 1).Cells(4).Value))
-            pElmt.AppendChild(CreateField(xmlDoc, "Delay_", dgCommand.Rows(i_ - 1).Cells(5).Value))
-            pElmt.AppendChild(CreateField(xmlDoc, "ID_", dgCommand.Rows(i_ - 1).Cells(0).Value))
-            pElmt.AppendChild(CreateField(xmlDoc, "Type_", dgCommand.Rows(i_ - 1).Cells(1).Value))
-            pElmt.AppendChild(CreateField(xmlDoc, "Value_", dgCommand.Rows(i_ - 1).Cells(3).Value))
+            pElmt.AppendChild(CreateField(xmlDoc, "Addr_", dgCommand.Rows(i_ - 1).Cells(eCmdCol.Addr_).Value))
+            pElmt.AppendChild(CreateField(xmlDoc, "addr_in", dgCommand.Rows(i_ - 1).Cells(eCmdCol.addr_in).Value))
+            pElmt.AppendChild(CreateField(xmlDoc, "cmd_in", dgCommand.Rows(i_ - 1).Cells(eCmdCol.cmd_in).Value))
+            pElmt.AppendChild(CreateField(xmlDoc, "cmd_index", dgCommand.Rows(i_ - 1).Cells(eCmdCol.cmd_index).Value))
+            pElmt.AppendChild(CreateField(xmlDoc, "Commnad_", dgCommand.Rows(i_ - 1).Cells(eCmdCol.Commnad_).Value))
+            pElmt.AppendChild(CreateField(xmlDoc, "Delay_", dgCommand.Rows(i_ - 1).Cells(eCmdCol.Delay_).Value))
+            pElmt.AppendChild(CreateField(xmlDoc, "ID_", dgCommand.Rows(i_ - 1).Cells(eCmdCol.ID_).Value))
+            pElmt.AppendChild(CreateField(xmlDoc, "Type_", dgCommand.Rows(i_ - 1).Cells(eCmdCol.Type_).Value))
+            pElmt.AppendChild(CreateField(xmlDoc, "Value_", dgCommand.Rows(i_ - 1).Cells(eCmdCol.Value_).Value))
 
             pElmt_p.AppendChild(pElmt)
         Next

@@ -295,9 +295,9 @@ Partial Public Class masterFrm
         Dim bIsSpcal As Boolean
 
 
-        ' Command &H97 is never resent. Other commands are resent while pSendCountRepeat is below
+        ' GetVersionNumber is never resent. Other commands are resent while pSendCountRepeat is below
         ' 2; this method only reads that counter.
-        If Not (CurStu.CurrCmd = &H97) Then
+        If Not (CurStu.CurrCmd = eDaLiCmd.GetVersionNumber) Then
             If pSendCountRepeat < 2 Then
                 pSendRepeatTotl += 1
                 lblRepeatCount.Text = pSendRepeatTotl
@@ -317,14 +317,14 @@ Partial Public Class masterFrm
 
         Me.refreshStatus(False)
 
-        ' For &H97, and for &HB9 when it is not special, CurrCmd is left as it is.
+        ' For GetVersionNumber, and for VerifyShortAddr when it is not special, CurrCmd is left as it is.
         vCmd = CurStu.CurrCmd
-        If vCmd = &H97 Then '检测ESL
-        ElseIf (vCmd = &H90) Or (vCmd = &H99) Then      '搜寻 
+        If vCmd = eDaLiCmd.GetVersionNumber Then '检测ESL
+        ElseIf (vCmd = eDaLiCmd.GetStatus) Or (vCmd = eDaLiCmd.GetDeviceType) Then      '搜寻 
             CurStu.CurrCmd = 0
             Me.Cursor = Cursors.Default
             TSPB1.Visible = False
-        ElseIf (vCmd = &HB9) Then
+        ElseIf (vCmd = eDaLiSpecialCmdAddr.VerifyShortAddr) Then
             bIsSpcal = CurStu.isSpecialCmd
             If bIsSpcal = True Then
                 '特殊情况的时间不出现
@@ -365,19 +365,19 @@ Partial Public Class masterFrm
         If mByte(1) = &HDD Then
             dgMonitor.Rows.Add()
             vIndex = dgMonitor.Rows.Count - 1
-            dgMonitor.Rows(vIndex).Cells(0).Value = vIndex + 1
-            dgMonitor.Rows(vIndex).Cells(2).Value = pStrTime & pMS
-            dgMonitor.Rows(vIndex).Cells(3).Value = gPreAddZero(Hex(mByte(2)), 2)
-            dgMonitor.Rows(vIndex).Cells(1).Value = "(Feedback)"
+            dgMonitor.Rows(vIndex).Cells(eMonitorCol.index_).Value = vIndex + 1
+            dgMonitor.Rows(vIndex).Cells(eMonitorCol.Time_).Value = pStrTime & pMS
+            dgMonitor.Rows(vIndex).Cells(eMonitorCol.Content_).Value = gPreAddZero(Hex(mByte(2)), 2)
+            dgMonitor.Rows(vIndex).Cells(eMonitorCol.Type_).Value = "(Feedback)"
             dgMonitor.FirstDisplayedScrollingRowIndex = vIndex
 
         ElseIf (mByte(1) = &HE1) Or (mByte(1) = &HE2) Then
             dgMonitor.Rows.Add()
             vPre = dgMonitor.Rows.Count - 1
-            dgMonitor.Rows(vPre).Cells(0).Value = vPre + 1
-            dgMonitor.Rows(vPre).Cells(2).Value = pStrTime & pMS
-            dgMonitor.Rows(vPre).Cells(3).Value = gPreAddZero(Hex(mByte(1)), 2)
-            dgMonitor.Rows(vPre).Cells(1).Value = ""
+            dgMonitor.Rows(vPre).Cells(eMonitorCol.index_).Value = vPre + 1
+            dgMonitor.Rows(vPre).Cells(eMonitorCol.Time_).Value = pStrTime & pMS
+            dgMonitor.Rows(vPre).Cells(eMonitorCol.Content_).Value = gPreAddZero(Hex(mByte(1)), 2)
+            dgMonitor.Rows(vPre).Cells(eMonitorCol.Type_).Value = ""
             dgMonitor.FirstDisplayedScrollingRowIndex = vPre
         ElseIf (mByte(1) = &HAA) Then
             ReturnControlData(mByte(2), mByte(3))
@@ -426,13 +426,13 @@ Partial Public Class masterFrm
 
         dgDevice.Rows.Add()
         vPov = dgDevice.Rows.Count
-        dgDevice.Rows(vPov - 1).Cells(0).Value = mAddr
-        dgDevice.Rows(vPov - 1).Cells(1).Value = mStatus
-        dgDevice.Rows(vPov - 1).Cells(2).Value = mName
+        dgDevice.Rows(vPov - 1).Cells(eDevCol.Addr_).Value = mAddr
+        dgDevice.Rows(vPov - 1).Cells(eDevCol.Status_).Value = mStatus
+        dgDevice.Rows(vPov - 1).Cells(eDevCol.Name_).Value = mName
         If isDescType Then
-            dgDevice.Rows(vPov - 1).Cells(3).Value = mType
+            dgDevice.Rows(vPov - 1).Cells(eDevCol.Type_).Value = mType
         Else
-            dgDevice.Rows(vPov - 1).Cells(3).Value = getDeviceTypeDesc(mType)
+            dgDevice.Rows(vPov - 1).Cells(eDevCol.Type_).Value = getDeviceTypeDesc(mType)
         End If
 
     End Sub
@@ -454,10 +454,10 @@ Partial Public Class masterFrm
 
         dgMonitor.Rows.Add()
         vIndexList = dgMonitor.Rows.Count - 1
-        dgMonitor.Rows(vIndexList).Cells(0).Value = vIndexList + 1
-        dgMonitor.Rows(vIndexList).Cells(1).Value = "(Err)"
-        dgMonitor.Rows(vIndexList).Cells(2).Value = pStrTime & pMS
-        dgMonitor.Rows(vIndexList).Cells(3).Value = vData
+        dgMonitor.Rows(vIndexList).Cells(eMonitorCol.index_).Value = vIndexList + 1
+        dgMonitor.Rows(vIndexList).Cells(eMonitorCol.Type_).Value = "(Err)"
+        dgMonitor.Rows(vIndexList).Cells(eMonitorCol.Time_).Value = pStrTime & pMS
+        dgMonitor.Rows(vIndexList).Cells(eMonitorCol.Content_).Value = vData
 
         dgMonitor.FirstDisplayedScrollingRowIndex = vIndexList
 eShoErr:
@@ -477,9 +477,9 @@ eShoErr:
         For i = 1 To 200000
             dgMonitor.Rows.Add()
             vIndexList = dgMonitor.Rows.Count - 1
-            dgMonitor.Rows(vIndexList).Cells(0).Value = vIndexList + 1
-            dgMonitor.Rows(vIndexList).Cells(1).Value = "(Err)"
-            dgMonitor.Rows(vIndexList).Cells(3).Value = "Test " & vIndexList
+            dgMonitor.Rows(vIndexList).Cells(eMonitorCol.index_).Value = vIndexList + 1
+            dgMonitor.Rows(vIndexList).Cells(eMonitorCol.Type_).Value = "(Err)"
+            dgMonitor.Rows(vIndexList).Cells(eMonitorCol.Content_).Value = "Test " & vIndexList
         Next
 
         dgMonitor.Visible = True
