@@ -66,7 +66,7 @@ Partial Public Class TFT40Frm
         FileChanged(False)
     End Sub
 
-    Private Sub TFT26Frm_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub TFT40Frm_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Dim ans As MsgBoxResult
 
         ' While the progress bar is showing, the form refuses to close.

@@ -92,7 +92,7 @@ Public Class upgradeFrm
     End Structure
     Private CurStu As myStatus
 
-    Private Sub btnConnect_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdLookUp.Click
+    Private Sub cmdLookUp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdLookUp.Click
         pUpdateFlag = 1
         LookupPro()
     End Sub
