@@ -532,10 +532,6 @@ Partial Public Class TFT40Frm
         CMD_PC_TO_HD_BootApp = &HF9E9
     End Enum
 
-    ''' <summary>
-    ''' This is a Structure, so copying CurStu into a local makes a copy. State changes must go
-    ''' through CurStu itself.
-    ''' </summary>
     Private Structure myStatus
         Dim CurrCmd As eMyCMD
         Dim CmdStaus As eCmdStatus

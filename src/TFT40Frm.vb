@@ -6,14 +6,10 @@ Partial Public Class TFT40Frm
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         Try
-            ' Components are released only on an explicit Dispose, not from a finalizer; the
-            ' container stays Nothing when the designer created no components.
             If disposing AndAlso components IsNot Nothing Then
                 components.Dispose()
             End If
         Finally
-            ' Runs in Finally so the base form is still disposed even if disposing the components
-            ' throws.
             MyBase.Dispose(disposing)
         End Try
     End Sub
@@ -31,31 +27,18 @@ Partial Public Class TFT40Frm
     Private Const cstIcoLeft2 As Integer = 336
     Private Const cstDefultFontSize As Integer = 16
     Private pp As New picPrintTextCls
-    ''' <summary>
-    ''' Unlike pp, this Collection is not created here and is Nothing until assigned.
-    ''' </summary>
     Private pTPCllt As Collection
-    ''' <summary>
-    ''' An upper bound of 4 gives five Byte entries, indices 0 to 4, all 0 at start.
-    ''' </summary>
     Private fontSize1(4) As Byte
     Private fontSize2(4) As Byte
     Private pFileName As String = ""
 
     Private Const cst_SendSize As Integer = 50
-    ''' <summary>
-    ''' Both counters are Integer and start at 0.
-    ''' </summary>
     Private CurPst, SendCount As Integer
     Private pFiltType As Byte
     Private pPicByt() As Byte
     Private pFiltAllowOrNot As Byte
     Private pCurPicIndex As Integer
     Private pClltDownload As Collection ' 保存所有要下载图片的路径。
-    ''' <summary>
-    ''' In VB.NET both names in one declaration get the Collection type, and both start as Nothing
-    ''' until assigned.
-    ''' </summary>
     Private pDownloadCapCllt, pDownloadPicCllt As Collection
     Private pDownloadOldCapCllt, pDownloadOldPicCllt As Collection
     ''' <summary>
@@ -81,9 +64,6 @@ Partial Public Class TFT40Frm
 
     Private CurStu As myStatus
 
-    ''' <summary>
-    ''' These arrays have no bounds yet and are Nothing until ReDim or assignment.
-    ''' </summary>
     Private pByt() As Byte
     Private pStrByte() As String
     Private pRndByte() As String
@@ -91,10 +71,6 @@ Partial Public Class TFT40Frm
     Private pCurDataByte() As Byte
 
 #Region "初始化"
-    ''' <summary>
-    ''' InitializeComponent must come first, because any code added here that touches a control
-    ''' would find it still Nothing.
-    ''' </summary>
     Public Sub New()
         ' This call is required by the Windows Form Designer.
         InitializeComponent()

@@ -31,7 +31,7 @@ Partial Public Class masterFrm
 
     'Returns whether the device has free addresses
     Private Function getFreeAddr(ByRef mAddr As Byte) As Boolean
-        ' Searches upward from the passed address for one not in column 0 of dgDevice, and on
+        ' Searches upward from the passed address for one not in the Addr_ column of dgDevice, and on
         ' success overwrites mAddr with it. When every address up to 63 is taken, the result is
         ' False and mAddr is unchanged. With AllAddr_ it returns True at once and leaves mAddr as
         ' passed.
@@ -203,7 +203,6 @@ L0:
         Me.Cursor = Cursors.WaitCursor
         CurStu.Index = 0
         CurStu.ExeCount = 0
-        ' Column 0 of the device grid holds the short address.
         CurStu.addr_ = dgDevice.Rows(dgDevice.CurrentRow.Index).Cells(eDevCol.Addr_).Value
         AddGroupPro()
     End Sub

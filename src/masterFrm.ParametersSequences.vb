@@ -103,8 +103,7 @@ Partial Public Class masterFrm
         CurStu.ExeCount = 0
         CurStu.Index = 0
         CurStu.cmdFinal = eFinalCmd.ReadParaSetting
-        ' Column 0 of the device grid holds the address. CByte throws if it is not a number in
-        ' 0..255.
+        ' CByte throws if the address is not a number in 0..255.
         CurStu.addr_ = CByte(dgDevice.Rows(dgDevice.CurrentRow.Index).Cells(eDevCol.Addr_).Value)
         DaLiCommandExe(CurStu.addr_, eDaLiCmd.GetVersionNumber, eDaLiCmdType.DaLi_Command, True, True, 0)
     End Sub
@@ -254,13 +253,13 @@ Partial Public Class masterFrm
     Private Sub exeAutoCmd(ByVal mRowIndex As Integer)
         Dim mAddr As Byte, mValue As Byte, mCmd As Byte, mCmd_index As Byte
         If mRowIndex < 0 Or mRowIndex >= dgCommand.Rows.Count Then : Exit Sub : End If
-        ' Columns 7 and 8 hold the raw address and command bytes written by AddCommand, and column
-        ' 6 holds the command index. The implicit Byte conversion throws if a cell holds anything
+        ' addr_in and cmd_in hold the raw address and command bytes written by AddCommand, and
+        ' cmd_index holds the command index. The implicit Byte conversion throws if a cell holds anything
         ' outside 0..255.
         mAddr = dgCommand.Rows(mRowIndex).Cells(eCmdCol.addr_in).Value
         mValue = dgCommand.Rows(mRowIndex).Cells(eCmdCol.cmd_in).Value
         mCmd_index = dgCommand.Rows(mRowIndex).Cells(eCmdCol.cmd_index).Value  'Command index
-        ' Index 0 sends the Value column (cell 3) as a level instead of sending the command byte.
+        ' Index 0 sends the Value_ column as a level instead of sending the command byte.
         If mCmd_index = 0 Then 'Set the OFF/MAX/MIN value
             Dim mIndex As Byte
             mIndex = dgCommand.Rows(mRowIndex).Cells(eCmdCol.Value_).Value

@@ -211,7 +211,7 @@ Partial Public Class masterFrm
     Private pFileDevice As String = ""
 
     ''' <summary>
-    ''' Only Addr_, Status_ and Type_ are written per device, so the Name_ column (cell 2) is not
+    ''' Only Addr_, Status_ and Type_ are written per device, so the Name_ column is not
     ''' saved.
     ''' </summary>
     Private Sub saveXmlData_DeviceList(ByVal mFileName As String)

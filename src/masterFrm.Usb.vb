@@ -418,8 +418,8 @@ Partial Public Class masterFrm
 
     End Function
     ''' <summary>
-    ''' The argument order differs from the column order: column 0 is address, 1 is status, 2 is
-    ''' name, 3 is type. With isDescType the type text is stored as given.
+    ''' The argument order differs from the column order (eDevCol). With isDescType the type text
+    ''' is stored as given.
     ''' </summary>
     Private Sub addDevice(ByVal mAddr As Byte, ByVal mName As String, ByVal mStatus As String, ByVal mType As String, Optional ByVal isDescType As Boolean = False)
         Dim vPov As Integer

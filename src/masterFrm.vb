@@ -19,10 +19,6 @@ Partial Public Class masterFrm
     Friend WithEvents btnDelCMD As System.Windows.Forms.Button
     Friend WithEvents btnEditCMD As System.Windows.Forms.Button
     Friend WithEvents btnAddCMD As System.Windows.Forms.Button
-    ''' <summary>
-    ''' ShowDialog returns a DialogResult. Only OK means the user chose a file, so read FileName
-    ''' only after checking for OK.
-    ''' </summary>
     Friend WithEvents sfdDevice As System.Windows.Forms.SaveFileDialog
     Friend WithEvents ofdDevice As System.Windows.Forms.OpenFileDialog
     Friend WithEvents id As System.Windows.Forms.DataGridViewTextBoxColumn
@@ -61,28 +57,12 @@ Partial Public Class masterFrm
     Friend WithEvents lblBufCount As System.Windows.Forms.Label
     Friend WithEvents Label53 As System.Windows.Forms.Label
 
-    ''' <summary>
-    ''' Dim at class level declares Private fields. Each lives as long as this form instance and
-    ''' starts at 0, False or Nothing until it is set.
-    ''' </summary>
     Dim pMS As Integer
 
     Dim CurStu As myStatus
-    ''' <summary>
-    ''' Declared with no bounds, so this array is Nothing until a ReDim or an assignment gives it
-    ''' storage. Check for Nothing before reading Length or any element.
-    ''' </summary>
     Dim pStrByte() As String
 
-    ''' <summary>
-    ''' Like pStrByte, this array has no storage until it is ReDimmed or assigned.
-    ''' </summary>
     Dim pStrDaLiByte() As String
-    ''' <summary>
-    ''' A Byte holds only 0 to 255. With integer overflow checks on, which is the VB default, going
-    ''' past 255 raises OverflowException instead of wrapping to 0. The same limit applies to
-    ''' pCurFindIndex and pCurRowIndex.
-    ''' </summary>
     Dim pCurAddrIndex As Byte
     Dim pCurFindIndex As Byte
     Dim pCurRowIndex As Byte
@@ -95,28 +75,11 @@ Partial Public Class masterFrm
     Dim pCurSearchAddr2 As Integer
     Dim pCurSearchAddr3 As Integer
     Dim pProgramAddr As Integer
-    ''' <summary>
-    ''' Being a Byte, this count cannot go above 255. Adding one more at 255 throws
-    ''' OverflowException instead of wrapping.
-    ''' </summary>
     Dim pAssignCount As Byte
-    ''' <summary>
-    ''' A VB Collection, indexed from 1 rather than 0. It is declared without New, so it stays
-    ''' Nothing until a new Collection is assigned, and calling Add, Count or Item on it before then
-    ''' throws NullReferenceException.
-    ''' </summary>
     Dim pRecCllt As Collection  '接受到的数据集合
     Dim pStrTime As String '字符串所代表的时间长度，
-    ''' <summary>
-    ''' Long is 64-bit, so this count is not capped at the Int32 limit that applies to pSendCount
-    ''' and pSendRepeatTotl.
-    ''' </summary>
     Dim pCountPacket As Long '要发送的命令的个数
 
-    ''' <summary>
-    ''' A Const inside a class with no access modifier is Private, so these values are visible only
-    ''' inside masterFrm.
-    ''' </summary>
     Const cst_SendSize = 50
     Const cst_CmdRepeatCount = 2    '重复命令的次数
 
