@@ -86,7 +86,7 @@ Partial Public Class TFT40Frm
             mmTag = Mid$(pDownloadCapCllt.Item(i), 6)
             mmSizeIVal = Val(Mid$(pDownloadCapCllt.Item(i), 3, 2))
             mmSize = Mid$(pDownloadCapCllt.Item(i), 5, 1)
-            If mmSizeIVal = 0 Then mmSizeIVal = 16
+            If mmSizeIVal = 0 Then mmSizeIVal = cstDefultFontSize
             PicCapTmp.Tag = mmTag
             If mmSize = "-" Then
                 pp.Print(mmTag, PicCapTmp, mmSizeIVal, Me.PictureBox1.BackColor, True)
@@ -324,7 +324,7 @@ Partial Public Class TFT40Frm
     ''' characters, which picToStr relies on.
     ''' </summary>
     Private Function getFS(ByVal mFS As Integer, Optional ByVal typeChar As String = "-") As String
-        If mFS = 0 Then mFS = 16
+        If mFS = 0 Then mFS = cstDefultFontSize
         If mFS < 10 Then
             Return "FS0" & Trim(mFS) & typeChar
         Else

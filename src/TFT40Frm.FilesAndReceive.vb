@@ -688,7 +688,7 @@ err_h:
         tmplen = mByte(3)
 
         Select Case tmpCMMD
-            Case &HF7B1 '获取得下载索引
+            Case eMyCMD.UPDATA_RESP_RESET '获取得下载索引
                 CurStu.CmdStaus = eCmdStatus.Free
                 CurStu.DevStatus = eDevStatus.Connected
                 PB.Value = 0
@@ -697,23 +697,23 @@ err_h:
                 ctlBusy()
 
 
-            Case &HF55E
+            Case eMyCMD.CRC_CHECK_ERROR
                 CurStu.CmdStaus = eCmdStatus.Free
                 gMsgErr("Parity error!", "Err")
 
-            Case &HF55F
+            Case eMyCMD.PSW_CHECK_ERROR
                 CurStu.CmdStaus = eCmdStatus.Free
                 gMsgErr("Wrong password!", "Err")
-            Case &HF9B9
+            Case eMyCMD.CMD_HD_TO_PC_Other
                 CurStu.CmdStaus = eCmdStatus.Free
 
-            ' Block replies. A5 in byte 6 means the block was accepted, and F7B4 marks the end of
-            ' one caption or picture. Captions (mode 1) are sent before pictures (mode 2), and
-            ' pCurPicIndex is 1-based within the current collection.
-            Case &HF7B2, &HF7B3, &HF7B4
+            ' Block replies. A5 in byte 6 means the block was accepted, and UPDATA_RESP_RESULT marks
+            ' the end of one caption or picture. Captions (mode 1) are sent before pictures (mode 2),
+            ' and pCurPicIndex is 1-based within the current collection.
+            Case eMyCMD.UPDATA_RESP_START, eMyCMD.UPDATA_RESP_DATA, eMyCMD.UPDATA_RESP_RESULT
 
                 If mByte(6) = &HA5 Then
-                    If tmpCMMD = &HF7B4 Then
+                    If tmpCMMD = eMyCMD.UPDATA_RESP_RESULT Then
                         If pDlTftWithCap = 1 Then
                             If pCurPicIndex = pDownloadCapCllt.Count Then
                                 If pDownloadPicCllt.Count = 0 Then
@@ -776,7 +776,7 @@ err_h:
 
                 End If
 
-            Case &HF6B1, &HF6A1
+            Case eMyCMD.CMD_HD_TO_PC_page_section, eMyCMD.CMD_PC_TO_HD_page_section
                 ' Byte 6 counts the sections sent. Below 10 the next one is sent. From 10 on, mode
                 ' 1 moves to the user-defined captions.
                 If mByte(6) >= 10 Then
@@ -802,7 +802,7 @@ err_h:
 
             ' Reply to GetDownloadIndex. The same two values come at bytes 6 and 10 before the
             ' download sequence starts.
-            Case &HF9D9
+            Case eMyCMD.CMD_HD_TO_PC_GetDownloadIndex
                 pRndOldInit = arrToLng(mByte, 4, 6)
                 pFlowOldIndex = arrToLng(mByte, 4, 10)
 

@@ -36,8 +36,8 @@ Partial Public Class TFT40Frm
                 newSection.pCaptionBText = "Kitchen"
                 newSection.pCaptionAType = 0
                 newSection.pCaptionBType = 0
-                newSection.pSecAFontSize = 16
-                newSection.pSecBFontSize = 16
+                newSection.pSecAFontSize = cstDefultFontSize
+                newSection.pSecBFontSize = cstDefultFontSize
                 ' Section 2 starts split, with Bathroom on the A half and Kitchen on the B half.
                 newSection.pSplit = 1
 
@@ -179,12 +179,12 @@ Partial Public Class TFT40Frm
         PicIcoCap20.Visible = False
         PicIcoCap21.Visible = False
         PicIcoCap22.Visible = False
-        Call pp.Print("(Label11)", PicIcoCap10, 16, PictureBox1.BackColor, True)
-        Call pp.Print("(Label12)", PicIcoCap11, 16, PictureBox1.BackColor, True)
-        Call pp.Print("(Label13)", PicIcoCap12, 16, PictureBox1.BackColor, True)
-        Call pp.Print("(Label21)", PicIcoCap20, 16, PictureBox1.BackColor, True)
-        Call pp.Print("(Label22)", PicIcoCap21, 16, PictureBox1.BackColor, True)
-        Call pp.Print("(Label23)", PicIcoCap22, 16, PictureBox1.BackColor, True)
+        Call pp.Print("(Label11)", PicIcoCap10, cstDefultFontSize, PictureBox1.BackColor, True)
+        Call pp.Print("(Label12)", PicIcoCap11, cstDefultFontSize, PictureBox1.BackColor, True)
+        Call pp.Print("(Label13)", PicIcoCap12, cstDefultFontSize, PictureBox1.BackColor, True)
+        Call pp.Print("(Label21)", PicIcoCap20, cstDefultFontSize, PictureBox1.BackColor, True)
+        Call pp.Print("(Label22)", PicIcoCap21, cstDefultFontSize, PictureBox1.BackColor, True)
+        Call pp.Print("(Label23)", PicIcoCap22, cstDefultFontSize, PictureBox1.BackColor, True)
 
         ' The collection must exist before newFile, which clears it first.
         pTPCllt = New Collection
@@ -552,9 +552,9 @@ L0:
             'Caption Font Size
             mSection.pSecAFontSize = fontSize1(i - 1)
             mSection.pSecBFontSize = fontSize2(i - 1)
-            ' A size of 0 is stored as 16, the default used in newFile.
-            If mSection.pSecAFontSize = 0 Then mSection.pSecAFontSize = 16
-            If mSection.pSecBFontSize = 0 Then mSection.pSecBFontSize = 16
+            ' A size of 0 is stored as the default size that newFile uses.
+            If mSection.pSecAFontSize = 0 Then mSection.pSecAFontSize = cstDefultFontSize
+            If mSection.pSecBFontSize = 0 Then mSection.pSecBFontSize = cstDefultFontSize
 
             If mChkSplit.Checked Then
                 mSection.pSectionBType = 1
