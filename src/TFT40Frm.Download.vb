@@ -501,10 +501,6 @@ Partial Public Class TFT40Frm
         Fixed_CmdPstType = 4
         Check_CmdPstType = 9
         Other_CmdPstType = 10
-        pType = Header_CmdPstType
-        pLen = Len_CmdPstType
-        pCMMD = Code_CmdPstType
-        pData = Data_CmdPstType
     End Enum
     Private Enum eMyCMD As Integer
         ''' <summary>

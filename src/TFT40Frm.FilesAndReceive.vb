@@ -490,9 +490,9 @@ err_handle:
 
         Dim tmpCmd As New clsCmd
         With tmpCmd
-            .addBits(eCmdPstType.pType, {CByte(&HCC), CByte(&H77)})
-            .addBits(eCmdPstType.pLen, {CByte(0), CByte(0)})
-            .addBits(eCmdPstType.pCMMD, {CByte(&HF9), CByte(&HD9)})
+            .addBits(eCmdPstType.Header_CmdPstType, {CByte(&HCC), CByte(&H77)})
+            .addBits(eCmdPstType.Len_CmdPstType, {CByte(0), CByte(0)})
+            .addBits(eCmdPstType.Code_CmdPstType, {CByte(&HF9), CByte(&HD9)})
             .addBits(eCmdPstType.Check_CmdPstType, {CByte(0), CByte(0)})
             ' Keep the length step before the checksum step, because the checksum verified in
             ' isCommandCheckOut spans the length bytes.

@@ -119,9 +119,9 @@ Partial Public Class TFT40Frm
         Dim CmdBits As New clsCmd
         With CmdBits
             '========================================
-            .addBits(otherMdl.eCmdPstType.CMD_HD_TYPE, New Byte() {&HCC, &H77})
-            .addBits(otherMdl.eCmdPstType.CMD_LEN_Main, New Byte() {0, 0})
-            .addBits(otherMdl.eCmdPstType.CMD_LEN_Sub, New Byte() {&HF9, &HC9})
+            .addBits(otherMdl.eCmdPstType.Header_CmdPstType, New Byte() {&HCC, &H77})
+            .addBits(otherMdl.eCmdPstType.Len_CmdPstType, New Byte() {0, 0})
+            .addBits(otherMdl.eCmdPstType.Code_CmdPstType, New Byte() {&HF9, &HC9})
             ' Splits pRndInit into four big-endian bytes, e.g. 100000 = 0x000186A0 gives 00 01 86
             ' A0. It must be between 0 and 2^31-1 for each CByte to succeed.
             .addBits(otherMdl.eCmdPstType.Data_CmdPstType, New Byte() {CByte(Int(pRndInit / (256 ^ 3))), _
@@ -133,7 +133,7 @@ Partial Public Class TFT40Frm
                 CByte(Int(otherMdl.gMod(pFlowIndex, 256 ^ 2) / 256)), _
                 CByte(otherMdl.gMod(pFlowIndex, 256))})
 
-            .addBits(otherMdl.eCmdPstType.CMD_CRC, New Byte() {0, 0})
+            .addBits(otherMdl.eCmdPstType.Check_CmdPstType, New Byte() {0, 0})
 
             .LenCacl_IpsConfig()
             .gCRC_IpsConfig(pStrByte)
@@ -162,11 +162,11 @@ Partial Public Class TFT40Frm
         Dim CmdBits As New clsCmd
         With CmdBits
             '========================================
-            .addBits(otherMdl.eCmdPstType.CMD_HD_TYPE, New Byte() {&HCC, &H77})
-            .addBits(otherMdl.eCmdPstType.CMD_LEN_Main, New Byte() {0, 0})
-            .addBits(otherMdl.eCmdPstType.CMD_LEN_Sub, New Byte() {&HF9, &HE9})
+            .addBits(otherMdl.eCmdPstType.Header_CmdPstType, New Byte() {&HCC, &H77})
+            .addBits(otherMdl.eCmdPstType.Len_CmdPstType, New Byte() {0, 0})
+            .addBits(otherMdl.eCmdPstType.Code_CmdPstType, New Byte() {&HF9, &HE9})
 
-            .addBits(otherMdl.eCmdPstType.CMD_CRC, New Byte() {0, 0})
+            .addBits(otherMdl.eCmdPstType.Check_CmdPstType, New Byte() {0, 0})
 
             .LenCacl_IpsConfig()
             .gCRC_IpsConfig(pStrByte)
@@ -262,9 +262,9 @@ Partial Public Class TFT40Frm
 
         With CmdBits
             '========================================
-            .addBits(otherMdl.eCmdPstType.CMD_HD_TYPE, New Byte() {&HCC, &H77})
-            .addBits(otherMdl.eCmdPstType.CMD_LEN_Main, New Byte() {0, 0})
-            .addBits(otherMdl.eCmdPstType.CMD_LEN_Sub, New Byte() {&HF7, &HA2})
+            .addBits(otherMdl.eCmdPstType.Header_CmdPstType, New Byte() {&HCC, &H77})
+            .addBits(otherMdl.eCmdPstType.Len_CmdPstType, New Byte() {0, 0})
+            .addBits(otherMdl.eCmdPstType.Code_CmdPstType, New Byte() {&HF7, &HA2})
             ' The first byte marks a picture (&H25) where captions use &HF. The index goes in a
             ' single byte, so mIndex above 255 makes CByte throw.
             .addBits(otherMdl.eCmdPstType.Data_CmdPstType, New Byte() {&H25, &H0, &H0, CByte(mIndex)})
@@ -275,7 +275,7 @@ Partial Public Class TFT40Frm
                 CByte(otherMdl.gMod(mLen, 256))})
 
             '-将所有索引
-            .addBits(otherMdl.eCmdPstType.CMD_CRC, New Byte() {0, 0})
+            .addBits(otherMdl.eCmdPstType.Check_CmdPstType, New Byte() {0, 0})
 
             .LenCacl_IpsConfig()
             .gCRC_IpsConfig(pStrByte)
@@ -365,9 +365,9 @@ Partial Public Class TFT40Frm
 
         With CmdBits
             '========================================
-            .addBits(otherMdl.eCmdPstType.CMD_HD_TYPE, New Byte() {&HCC, &H77})
-            .addBits(otherMdl.eCmdPstType.CMD_LEN_Main, New Byte() {0, 0})
-            .addBits(otherMdl.eCmdPstType.CMD_LEN_Sub, New Byte() {&HF7, &HA2})
+            .addBits(otherMdl.eCmdPstType.Header_CmdPstType, New Byte() {&HCC, &H77})
+            .addBits(otherMdl.eCmdPstType.Len_CmdPstType, New Byte() {0, 0})
+            .addBits(otherMdl.eCmdPstType.Code_CmdPstType, New Byte() {&HF7, &HA2})
             '---------
             .addBits(otherMdl.eCmdPstType.Data_CmdPstType, New Byte() {&HF, &H0, &H0, CByte(mIndex)})
             .addBits(otherMdl.eCmdPstType.Data_CmdPstType, New Byte() {CByte(Int(mLen / (256 ^ 3))), _
@@ -376,7 +376,7 @@ Partial Public Class TFT40Frm
                 CByte(otherMdl.gMod(mLen, 256))})
 
             '-将所有索引
-            .addBits(otherMdl.eCmdPstType.CMD_CRC, New Byte() {0, 0})
+            .addBits(otherMdl.eCmdPstType.Check_CmdPstType, New Byte() {0, 0})
 
             .LenCacl_IpsConfig()
             .gCRC_IpsConfig(pStrByte)
@@ -489,9 +489,9 @@ Partial Public Class TFT40Frm
             Dim CmdBits As New clsCmd
             With CmdBits
                 '========================================
-                .addBits(otherMdl.eCmdPstType.CMD_HD_TYPE, New Byte() {&HCC, &H77})
-                .addBits(otherMdl.eCmdPstType.CMD_LEN_Main, New Byte() {0, 0})
-                .addBits(otherMdl.eCmdPstType.CMD_LEN_Sub, New Byte() {&HF7, &HA3})
+                .addBits(otherMdl.eCmdPstType.Header_CmdPstType, New Byte() {&HCC, &H77})
+                .addBits(otherMdl.eCmdPstType.Len_CmdPstType, New Byte() {0, 0})
+                .addBits(otherMdl.eCmdPstType.Code_CmdPstType, New Byte() {&HF7, &HA3})
 
                 '-最多25个, 索引自动加1
                 'mCnt 包含两个设置参数
@@ -501,7 +501,7 @@ Partial Public Class TFT40Frm
                 .addBytes(otherMdl.eCmdPstType.Data_CmdPstType, mByt)
 
                 '-将所有索引
-                .addBits(otherMdl.eCmdPstType.CMD_CRC, New Byte() {0, 0})
+                .addBits(otherMdl.eCmdPstType.Check_CmdPstType, New Byte() {0, 0})
 
                 .LenCacl_IpsConfig()
                 .gCRC_IpsConfig(pStrByte)
@@ -546,15 +546,15 @@ Partial Public Class TFT40Frm
         Dim BitData() As Byte
         Dim CmdBits As New clsCmd
         With CmdBits
-            .addBits(otherMdl.eCmdPstType.CMD_HD_TYPE, New Byte() {&HCC, &H77})
-            .addBits(otherMdl.eCmdPstType.CMD_LEN_Main, New Byte() {0, 0})
-            .addBits(otherMdl.eCmdPstType.CMD_LEN_Sub, New Byte() {&HF7, &HA4})
+            .addBits(otherMdl.eCmdPstType.Header_CmdPstType, New Byte() {&HCC, &H77})
+            .addBits(otherMdl.eCmdPstType.Len_CmdPstType, New Byte() {0, 0})
+            .addBits(otherMdl.eCmdPstType.Code_CmdPstType, New Byte() {&HF7, &HA4})
 
             '----------
             .addBits(otherMdl.eCmdPstType.Data_CmdPstType, New Byte() {CByte(Me.SendCount \ 256), CByte(Me.SendCount Mod 256)})
             '-
 
-            .addBits(otherMdl.eCmdPstType.CMD_CRC, New Byte() {0, 0})
+            .addBits(otherMdl.eCmdPstType.Check_CmdPstType, New Byte() {0, 0})
 
             .LenCacl_IpsConfig()
             .gCRC_IpsConfig(pStrByte)

@@ -319,14 +319,14 @@ Partial Public Class masterFrm
         If _isSpecial Then
             Select Case mAddr
                 Case eDaLiSpecialCmdAddr.Terminate_Addr
-                Case eDaLiSpecialCmdAddr.InitialValueControl_Addr
-                Case eDaLiSpecialCmdAddr.Randomize_Addr
-                Case eDaLiSpecialCmdAddr.Compare_Addr
-                Case eDaLiSpecialCmdAddr.Withdraw_Addr
-                Case eDaLiSpecialCmdAddr.SearchHigh_Addr
-                Case eDaLiSpecialCmdAddr.SearchMiddle_Addr
-                Case eDaLiSpecialCmdAddr.SearchLow_Addr
-                Case eDaLiSpecialCmdAddr.Programshort_Addr
+                Case eDaLiSpecialCmdAddr.Initialise_
+                Case eDaLiSpecialCmdAddr.Randomise_
+                Case eDaLiSpecialCmdAddr.Compare_
+                Case eDaLiSpecialCmdAddr.WithDraw_
+                Case eDaLiSpecialCmdAddr.SearchAddrH
+                Case eDaLiSpecialCmdAddr.SearchAddrM
+                Case eDaLiSpecialCmdAddr.SearchAddrL
+                Case eDaLiSpecialCmdAddr.ProgramAddr_
                 Case eDaLiSpecialCmdAddr.DeleteAllAddr
                 Case eDaLiSpecialCmdAddr.SaveToDTR_Addr
             End Select

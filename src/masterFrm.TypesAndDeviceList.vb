@@ -67,15 +67,6 @@ Partial Public Class masterFrm
         SearchAddrM = &HB3
         SearchAddrL = &HB5
         ProgramAddr_ = &HB7
-        ' The names the bus monitor uses for the same commands.
-        InitialValueControl_Addr = Initialise_
-        Randomize_Addr = Randomise_
-        Compare_Addr = Compare_
-        Withdraw_Addr = WithDraw_
-        SearchHigh_Addr = SearchAddrH
-        SearchMiddle_Addr = SearchAddrM
-        SearchLow_Addr = SearchAddrL
-        Programshort_Addr = ProgramAddr_
         ' Deleting all addresses sends DTR 255 and then "store DTR as short address" to broadcast.
         DeleteAllAddr = &HFF
     End Enum

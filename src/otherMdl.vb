@@ -101,17 +101,6 @@ Public Module otherMdl
         Check_CmdPstType = 9
         Other_CmdPstType
 
-        ' The names upgradeFrm and TFT40Frm give the same frame parts.
-        CmdBaseType = Header_CmdPstType
-        IndexType = Len_CmdPstType
-        BlockCodeType = Code_CmdPstType
-        CmdDataType = Data_CmdPstType
-        ReservedCodeType = Check_CmdPstType
-        CMD_HD_TYPE = Header_CmdPstType
-        CMD_LEN_Main = Len_CmdPstType
-        CMD_LEN_Sub = Code_CmdPstType
-        CMD_CRC = Check_CmdPstType
-
     End Enum
 
 #End Region

@@ -114,10 +114,10 @@ Public Class upgradeFrm
             Dim cmd As New clsCmd
             Dim mByte() As Byte
             With cmd
-                Call .addBits(eCmdPstType.CmdBaseType, &HBB, &H33)
-                Call .addBits(eCmdPstType.IndexType, &H0, &H0)
-                Call .addBits(eCmdPstType.BlockCodeType, &HF5, &HA1)
-                Call .addBits(eCmdPstType.ReservedCodeType, &H0, &H0)
+                Call .addBits(eCmdPstType.Header_CmdPstType, &HBB, &H33)
+                Call .addBits(eCmdPstType.Len_CmdPstType, &H0, &H0)
+                Call .addBits(eCmdPstType.Code_CmdPstType, &HF5, &HA1)
+                Call .addBits(eCmdPstType.Check_CmdPstType, &H0, &H0)
 
                 Call .LenCacl_IpsConfig()
                 Call .gCRC_IpsConfig(pStrByte)
@@ -548,15 +548,15 @@ Label_Exit:
                 Dim mByte() As Byte
 
                 With cmd
-                    Call .addBits(eCmdPstType.CmdBaseType, &HBB, &H33)
-                    Call .addBits(eCmdPstType.IndexType, &H0, &H0)
-                    Call .addBits(eCmdPstType.BlockCodeType, &HF5, &HA3)
+                    Call .addBits(eCmdPstType.Header_CmdPstType, &HBB, &H33)
+                    Call .addBits(eCmdPstType.Len_CmdPstType, &H0, &H0)
+                    Call .addBits(eCmdPstType.Code_CmdPstType, &HF5, &HA3)
                     ' The data frame carries the block number, then the real block length, each as
                     ' two bytes high first, then the data.
-                    Call .addBits(eCmdPstType.CmdDataType, SendCount \ 256&, SendCount Mod 256&)
-                    Call .addBits(eCmdPstType.CmdDataType, tmpCnt \ 256&, tmpCnt Mod 256&)
+                    Call .addBits(eCmdPstType.Data_CmdPstType, SendCount \ 256&, SendCount Mod 256&)
+                    Call .addBits(eCmdPstType.Data_CmdPstType, tmpCnt \ 256&, tmpCnt Mod 256&)
                     Call .addBytes(eCmdPstType.Data_CmdPstType, newByt)
-                    Call .addBits(eCmdPstType.ReservedCodeType, &H0, &H0)
+                    Call .addBits(eCmdPstType.Check_CmdPstType, &H0, &H0)
 
                     Call .LenCacl_IpsConfig()
                     Call .gCRC_IpsConfig(pStrByte)
@@ -609,13 +609,13 @@ Label_Exit:
             Dim cmd As New clsCmd
             Dim mByte() As Byte
             With cmd
-                Call .addBits(eCmdPstType.CmdBaseType, &HBB, &H33)
-                Call .addBits(eCmdPstType.IndexType, &H0, &H0)
-                Call .addBits(eCmdPstType.BlockCodeType, &HF5, &HA4)
+                Call .addBits(eCmdPstType.Header_CmdPstType, &HBB, &H33)
+                Call .addBits(eCmdPstType.Len_CmdPstType, &H0, &H0)
+                Call .addBits(eCmdPstType.Code_CmdPstType, &HF5, &HA4)
                 ' The end command carries the number of data blocks sent, two bytes high first.
                 ' The device's reply to it carries the final result.
-                Call .addBits(eCmdPstType.CmdDataType, SendCount \ 256&, SendCount Mod 256&)
-                Call .addBits(eCmdPstType.ReservedCodeType, &H0, &H0)
+                Call .addBits(eCmdPstType.Data_CmdPstType, SendCount \ 256&, SendCount Mod 256&)
+                Call .addBits(eCmdPstType.Check_CmdPstType, &H0, &H0)
                 Call .LenCacl_IpsConfig()
                 Call .gCRC_IpsConfig(pStrByte)
                 Call .GetCmdBits(mByte)
@@ -738,28 +738,28 @@ Label_Error:
             Dim mByte() As Byte
 
             With cmd
-                Call .addBits(eCmdPstType.CmdBaseType, &HBB, &H33)
-                Call .addBits(eCmdPstType.IndexType, &H0, &H0)
-                Call .addBits(eCmdPstType.BlockCodeType, &HF5, &HA2)
+                Call .addBits(eCmdPstType.Header_CmdPstType, &HBB, &H33)
+                Call .addBits(eCmdPstType.Len_CmdPstType, &H0, &H0)
+                Call .addBits(eCmdPstType.Code_CmdPstType, &HF5, &HA2)
 
                 ' The start frame holds the load address and then the image size, each as four
                 ' bytes high first. With gHexToLong reading "8006000" as hex and a 120-byte image,
                 ' that is 08 00 60 00 then 00 00 00 78.
                 AppLen = gHexToLong(txtAddrStart.Text)
 
-                Call .addBits(eCmdPstType.CmdDataType, _
+                Call .addBits(eCmdPstType.Data_CmdPstType, _
                     CByte(Int(AppLen / &H1000000)), _
                     CByte(Int(gMod(AppLen, &H1000000) / &H10000)), _
                     CByte(Int(gMod(AppLen, &H10000) / 256)), _
                     CByte(gMod(AppLen, 256)))
 
-                Call .addBits(eCmdPstType.CmdDataType, _
+                Call .addBits(eCmdPstType.Data_CmdPstType, _
                     CByte(Int(mSize / &H1000000)), _
                     CByte(Int(mSize / &H10000)), _
                     CByte(Int(gMod(mSize, 65536) / 256)), _
                     CByte(gMod(mSize, 256)))
 
-                Call .addBits(eCmdPstType.ReservedCodeType, &H0, &H0)
+                Call .addBits(eCmdPstType.Check_CmdPstType, &H0, &H0)
 
                 '----------------------------------------------------------
                 '到此为止所有位已经填妥
