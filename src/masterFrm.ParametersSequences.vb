@@ -336,81 +336,80 @@ Partial Public Class masterFrm
             If (mAddr And &H1) = 0 Then : _DescCmd = "Power consuming control" : _
             Else
                 Select Case mCmd
-                    Case eCommdCycleType.AddGroup_Cmd '0x60: add group number:0<=group<=15 
+                    Case eDaLiCmd.AddGroup_ '0x60: add group number:0<=group<=15 
                         _DescCmd = "Add group"
-                    Case eCommdCycleType.AddScene_Cmd '0x40:add scene number:0<=scene<=15
+                    Case eDaLiCmd.AddScene_ '0x40:add scene number:0<=scene<=15
                         _DescCmd = "Add scene"
-                    Case eCommdCycleType.DeleteGroup_Cmd '0x70:delete group number:0<=group<=15
+                    Case eDaLiCmd.DelGroup_ '0x70:delete group number:0<=group<=15
                         _DescCmd = "Delete group"
-                    Case eCommdCycleType.DeleteScene_Cmd '0x50:delete scene      number:=0<=scene<=15
+                    Case eDaLiCmd.DelScene_ '0x50:delete scene      number:=0<=scene<=15
                         _DescCmd = "Delete scene"
-                    Case eCommdCycleType.ThePowerDown_Cmd '0x2:power down
+                    Case eDaLiCmd.Down_dimming '0x2:power down
                         _DescCmd = "Down"
-                    Case eCommdSaveEventType.DtrSaveFaderate_Cmd '0x2f:save to memory(run aftre receive the dtr1 value)
+                    Case eDaLiCmd.DTR_as_FadeRate_ '0x2f:save to memory(run aftre receive the dtr1 value)
                         _DescCmd = "DTR save as faderate"
-                    Case eCommdSaveEventType.DtrSaveFadetime_Cmd '0x2e:save to memory(run aftre receive the dtr1 value)
+                    Case eDaLiCmd.DTR_as_FadeTime_ '0x2e:save to memory(run aftre receive the dtr1 value)
                         _DescCmd = "DTR save as fadetime"
-                    Case eCommdSaveEventType.DtrSaveFailureLevel_Cmd '0x2c:save to memory(run aftre receive the dtr1 value)
+                    Case eDaLiCmd.DTR_as_FailureValue_ '0x2c:save to memory(run aftre receive the dtr1 value)
                         _DescCmd = "DTR save as failure level"
-                    Case eCommdSaveEventType.DtrSaveMaxLevel_Cmd '0x2a:save to memory(run aftre receive the dtr1 value)
+                    Case eDaLiCmd.DTR_as_MaxValue_ '0x2a:save to memory(run aftre receive the dtr1 value)
                         _DescCmd = "DTR save as max level"
-                    Case eCommdSaveEventType.DtrSaveMinLevel_Cmd '0x2b:save to memory(run aftre receive the dtr1 value)
+                    Case eDaLiCmd.DTR_as_MinValue_ '0x2b:save to memory(run aftre receive the dtr1 value)
                         _DescCmd = "DTR save as min level"
-                    Case eCommdSaveEventType.DtrSavePowerOnLevel_Cmd '0x2d:save to memory(run aftre receive the dtr1 value)
+                    Case eDaLiCmd.DTR_as_PowerOnValue_ '0x2d:save to memory(run aftre receive the dtr1 value)
                         _DescCmd = "DTR save as power on level"
-                    Case eCommdQueryType.GetDevType '0x99:read device type
+                    Case eDaLiCmd.GetDeviceType '0x99:read device type
                         _DescCmd = "Get device type"
-                    Case eCommdQueryType.GetDTR_ '0x98:read dtr value
+                    Case eDaLiCmd.GetDTR_value '0x98:read dtr value
                         _DescCmd = "Get DTR value"
-                    Case eCommdQueryType.GetGroup0_7 '0xc0:read group0~7 status
+                    Case eDaLiCmd.GetGroup0_7 '0xc0:read group0~7 status
                         _DescCmd = "Get group0_7"
-                    Case eCommdQueryType.GetGroup8_15 '0xc1:read group8~15 status
+                    Case eDaLiCmd.GetGroup8_15 '0xc1:read group8~15 status
                         _DescCmd = "Get group8_15"
-                    Case eCommdQueryType.GetScene '0xb0:read scene level
+                    Case eDaLiCmd.GetScene_ '0xb0:read scene level
                         _DescCmd = "Get scene"
-                    Case eCommdQueryType.GetStatus '0x90:read device status
+                    Case eDaLiCmd.GetStatus '0x90:read device status
                         _DescCmd = "Get status"
-                    Case eCommdQueryType.GetVersionNumber '0x97:read version number
+                    Case eDaLiCmd.GetVersionNumber '0x97:read version number
                         _DescCmd = "Get edition"
-                    Case eCommdQueryType.GetFadeTime_Rate '0xa5:read fadetime and fade rate
+                    Case eDaLiCmd.FadeTimeRate_ '0xa5:read fadetime and fade rate
                         _DescCmd = "Get fade time and fade rate"
-                    Case eCommdSetControlPower.SetMax_Cmd '0x05:Power up to the max value
+                    Case eDaLiCmd.Max_dimming '0x05:Power up to the max value
                         _DescCmd = "Max"
-                    Case eCommdSetControlPower.SetMin_Cmd '0x06:Power down to the min value
+                    Case eDaLiCmd.Min_dimming '0x06:Power down to the min value
                         _DescCmd = "Min"
-                    Case eCommdSetControlPower.SetOff_Cmd '0x00:Power off
+                    Case eDaLiCmd.Off_dimming '0x00:Power off
                         _DescCmd = "Off"
-                    Case eCommdSetControlPower.SetReset_Cmd '0x20:Reset to factory default
+                    Case eDaLiCmd.Reset_dimming '0x20:Reset to factory default
                         _DescCmd = "Reset"
-                    Case eCommdSetControlPower.StepDown_Cmd '0x04
+                    Case eDaLiCmd.StepDown_dimming '0x04
                         _DescCmd = "Step down"
-                    Case eCommdSetControlPower.StepUP_Cmd  '0x03
+                    Case eDaLiCmd.StepUp_dimming  '0x03
                         _DescCmd = "Step up"
-                    Case eCommdSetControlPower.ThePowerUp_Cmd '0x01: power up
+                    Case eDaLiCmd.Up_dimming '0x01: power up
                         _DescCmd = "Up"
-                    Case eCommdSpecialDefineType.DTR_AsShortAddr_Cmd '0x80:dtr value as short address 0<=addr_<=31
+                    Case eDaLiCmd.UpdateDTR_asAddr '0x80:dtr value as short address 0<=addr_<=31
                         _DescCmd = "DTR as short address"
-                    Case eCommdSpecialDefineType.UseScene_Cmd '0x10:use scene  0<=scene<=15
+                    Case eDaLiCmd.useScene_ '0x10:use scene  0<=scene<=15
                         _DescCmd = "Use scene"
-                    Case eCommdReturnType.GetCurLevelReturn '0xa0:scene level
+                    Case eDaLiCmd.ValueCurrent_ '0xa0:scene level
                         _DescCmd = "Get the current level"
-                    Case eCommdReturnType.GetFailureLevelReturn '0xa4:failure level
+                    Case eDaLiCmd.ValueFailuer_ '0xa4:failure level
                         _DescCmd = "Get failuer level"
-                    Case eCommdReturnType.GetMaxLevelReturn '0xa1:max level
+                    Case eDaLiCmd.ValueMax_ '0xa1:max level
                         _DescCmd = "Get max level"
-                    Case eCommdReturnType.GetMinLevelReturn '0xa2:min level
+                    Case eDaLiCmd.ValueMin_ '0xa2:min level
                         _DescCmd = "Get min level"
-                    Case eCommdReturnType.GetPhysicalMinLevelReturn '0x9a:physical min level
+                    Case eDaLiCmd.ValuePhyscMin_ '0x9a:physical min level
                         _DescCmd = "Get physical min level"
-                    Case eCommdReturnType.GetPowerOnLevelReturn '0xa3:power on level
+                    Case eDaLiCmd.ValuePowerUp_ '0xa3:power on level
                         _DescCmd = "Get power on level"
                 End Select
             End If
         End If
 
 
-        ' Cells are filled by position: 0 sequence number, 1 type, 2 time, 3 both bytes in hex, 4
-        ' address, 5 description. Changing the grid's column order changes what lands where.
+        ' The Content_ cell shows both bytes in hex.
         Me.dgMonitor.Rows.Add()
         mRowList = Me.dgMonitor.Rows.Count - 1
         Me.dgMonitor.Rows(mRowList).Cells(eMonitorCol.index_).Value = mRowList + 1

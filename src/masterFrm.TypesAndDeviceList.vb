@@ -80,58 +80,6 @@ Partial Public Class masterFrm
         BroadcastCmd = &HE0
     End Enum
 
-    Private Enum eCommdCycleType As Integer
-        ThePowerDown_Cmd = &H2
-        AddScene_Cmd = &H40
-        DeleteScene_Cmd = &H50
-        AddGroup_Cmd = &H60
-        DeleteGroup_Cmd = &H70
-    End Enum
-
-    Private Enum eCommdSaveEventType As Integer
-        DtrSaveMaxLevel_Cmd = &H2A
-        DtrSaveMinLevel_Cmd = &H2B
-        DtrSaveFailureLevel_Cmd = &H2C
-        DtrSavePowerOnLevel_Cmd = &H2D
-        DtrSaveFadetime_Cmd = &H2E
-        DtrSaveFaderate_Cmd = &H2F
-    End Enum
-
-    Private Enum eCommdQueryType As Integer
-        GetStatus = &H90
-        GetVersionNumber = &H97
-        GetDTR_ = &H98
-        GetDevType = &H99
-        GetFadeTime_Rate = &HA5
-        GetScene = &HB0
-        GetGroup0_7 = &HC0
-        GetGroup8_15 = &HC1
-    End Enum
-
-    Private Enum eCommdSetControlPower As Integer
-        SetOff_Cmd = &H0
-        ThePowerUp_Cmd = &H1
-        StepUP_Cmd = &H3
-        StepDown_Cmd = &H4
-        SetMax_Cmd = &H5
-        SetMin_Cmd = &H6
-        SetReset_Cmd = &H20
-    End Enum
-
-    Private Enum eCommdSpecialDefineType As Integer
-        UseScene_Cmd = &H10
-        DTR_AsShortAddr_Cmd = &H80
-    End Enum
-
-    Private Enum eCommdReturnType As Integer
-        GetPhysicalMinLevelReturn = &H9A
-        GetCurLevelReturn = &HA0
-        GetMaxLevelReturn = &HA1
-        GetMinLevelReturn = &HA2
-        GetPowerOnLevelReturn = &HA3
-        GetFailureLevelReturn = &HA4
-    End Enum
-
     Private Enum eDaLiCmdType
         Brightness_value
         DaLi_Command
