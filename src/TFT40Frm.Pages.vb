@@ -55,9 +55,9 @@ Partial Public Class TFT40Frm
         Next
         showTFT_Info(1)
         ' Setting Value fires ValueChanged when it differs, which first saves the controls into
-        ' page l. Page 1 is shown above and l set to it, so the controls already hold page 1's
-        ' new data and go back into page 1 when that happens.
-        l = 1
+        ' page pShownPage. Page 1 is shown above and pShownPage set to it, so the controls already
+        ' hold page 1's new data and go back into page 1 when that happens.
+        pShownPage = 1
         txtPageIndex.Value = 1
 
         pFileName = ""
@@ -490,14 +490,14 @@ L0:
     Private Sub pageIndexChanged()
         If isBusy() Then            'Due to UI not ready, block it temp.
         Else
-            ' l holds the page currently on screen; 0 means nothing has been shown yet, so page 1
-            ' is used.
-            If l = 0 Then l = 1
-            ' The screen is saved back into the old page before the new one is loaded. Updating l
-            ' first would write the old screen into the new page.
-            Call UpdateTFTinfo(l)
+            ' pShownPage holds the page currently on screen; 0 means nothing has been shown yet, so
+            ' page 1 is used.
+            If pShownPage = 0 Then pShownPage = 1
+            ' The screen is saved back into the old page before the new one is loaded. Updating
+            ' pShownPage first would write the old screen into the new page.
+            Call UpdateTFTinfo(pShownPage)
             Call showTFT_Info(txtPageIndex.Value)
-            l = txtPageIndex.Value
+            pShownPage = txtPageIndex.Value
         End If
     End Sub
 

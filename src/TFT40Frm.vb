@@ -58,7 +58,7 @@ Partial Public Class TFT40Frm
     ''' <summary>
     ''' The page number now on screen, 0 until one is shown.
     ''' </summary>
-    Private l As Integer
+    Private pShownPage As Integer
     Private pChanged As Boolean
     Private pCancel As Boolean
 
